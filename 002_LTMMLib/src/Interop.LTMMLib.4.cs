@@ -716,6 +716,16 @@ namespace LTMMLib
         [DispId(6)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Refresh();
+        
+        /// <summary>
+        /// Number of entries; Item takes 0 to Count - 1.
+        /// </summary>
+        int Count { get; }
+        
+        /// <summary>
+        /// Index of the selected entry, or -1 for none.
+        /// </summary>
+        int Selection { get; set; }
     }
     
     /// <summary>

@@ -3,6 +3,7 @@ namespace LTMMLib
     using System;
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
+    using System.Runtime.InteropServices.ComTypes;
 
     /// <summary>
     /// TypeLibType 0x1040 combines FDual and FDispatchable, so calls can go through the vtable or

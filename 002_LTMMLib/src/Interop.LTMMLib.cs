@@ -198,6 +198,16 @@ namespace LTMMLib {
         /// </summary>
         [DispId(5)]
         int Find([In] int Width, [In] int Height);
+        
+        /// <summary>
+        /// Number of entries; Item takes 0 to Count - 1.
+        /// </summary>
+        int Count { get; }
+        
+        /// <summary>
+        /// Index of the selected entry, or -1 for none.
+        /// </summary>
+        int Selection { get; set; }
     }
     
     [TypeLibType(((short)(4160)))]
@@ -230,6 +240,16 @@ namespace LTMMLib {
         // from IltmmCompressors1
         [DispId(6)]
         new void Refresh();
+        
+        /// <summary>
+        /// Number of entries; Item takes 0 to Count - 1.
+        /// </summary>
+        int Count { get; }
+        
+        /// <summary>
+        /// Index of the selected entry, or -1 for none.
+        /// </summary>
+        int Selection { get; set; }
     }
     
     [TypeLibType(((short)(4160)))]
