@@ -11,7 +11,7 @@ Imports System.Threading
 Public Module Ui
     Private ReadOnly _queue As New BlockingCollection(Of Action)
     Private _thread As Thread
-    Private ReadOnly _pristineIni As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "QuaraNia.ini"))
+    Private ReadOnly _pristineIni As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "shipped.ini"))
 
     Public Sub Run(ByVal body As Action)
         If _thread Is Nothing Then
@@ -65,7 +65,145 @@ Public Module Ui
         Return main
     End Function
 
+    ''' <summary>
+    ''' Texts of the message boxes answered so far in this test.
+    ''' </summary>
+    Public ReadOnly Shown As New List(Of String)
+    Private ReadOnly _answers As New Queue(Of Action(Of Form))
+    Private ReadOnly _answered As New List(Of Form)
+    Private WithEvents _timer As Windows.Forms.Timer
+
+    ''' <summary>
+    ''' Answers the next modal dialog that opens, in the order they are given.
+    ''' </summary>
+    Public Sub Answer(ByVal ParamArray answers() As Action(Of Form))
+        For Each a As Action(Of Form) In answers
+            _answers.Enqueue(a)
+        Next
+        If _timer Is Nothing Then _timer = New Windows.Forms.Timer() With {.Interval = 50}
+        _timer.Start()
+    End Sub
+
+    Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
+        If _answers.Count = 0 Then
+            _timer.Stop()
+            Return
+        End If
+        For Each dialog As Form In Application.OpenForms
+            ' The same dialog is not answered twice in a row: it stays open while its answer runs.
+            If dialog.Visible AndAlso dialog.Modal AndAlso Not _answered.Contains(dialog) Then
+                _answered.Clear()
+                _answered.Add(dialog)
+                ' Run after the tick: a dialog the answer opens gets its own tick, which would not
+                ' come while this one runs.
+                dialog.BeginInvoke(_answers.Dequeue(), dialog)
+                Return
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A message box: its text is kept in Shown and it returns the given result.
+    ''' </summary>
+    Public Function Reply(Optional ByVal result As DialogResult = DialogResult.OK) As Action(Of Form)
+        Return Sub(box)
+                   Shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                   box.DialogResult = result
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' Clicks the dialog's button with this text, after setting its fields.
+    ''' </summary>
+    Public Function Press(ByVal button As String, Optional ByVal fill As Action(Of Form) = Nothing) As Action(Of Form)
+        Return Sub(dialog)
+                   If fill IsNot Nothing Then fill(dialog)
+                   Find(Of Button)(dialog, Function(b) b.Text = button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>
+    ''' An InputBox: types the text and clicks OK.
+    ''' </summary>
+    Public Function Type(ByVal text As String) As Action(Of Form)
+        Return Press("OK", Sub(box) Find(Of TextBox)(box, Function(t) True).Text = text)
+    End Function
+
+    ''' <summary>
+    ''' A file dialog: the file's name, the filter's index (0-based), then Open or Save.
+    ''' </summary>
+    Public Function ChooseFile(ByVal fileName As String, Optional ByVal filter As Integer = 0) As Action(Of Form)
+        Return Sub(dialog)
+                   Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList AndAlso c.Items.Count > 0).SelectedIndex = filter
+                   Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = fileName
+                   Find(Of Button)(dialog, Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    Public Function Find(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
+        For Each child As Control In parent.Controls
+            If TypeOf child Is T AndAlso match(CType(child, T)) Then Return CType(child, T)
+            Dim found As T = Find(child, match)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' A picture of its own for the tests: white, with a black bar.
+    ''' </summary>
+    Public Function MakePicture(ByVal width As Integer, ByVal height As Integer) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "quarania-picture-" & width & "x" & height & ".bmp")
+        Using picture As New Bitmap(width, height), g As Graphics = Graphics.FromImage(picture)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, width \ 4, height \ 2, width \ 2, 4)
+            picture.Save(file, Imaging.ImageFormat.Bmp)
+        End Using
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' A drag with the mouse over the picture, in its own coordinates.
+    ''' </summary>
+    Public Sub Drag(ByVal main As Main, ByVal fromPoint As Point, ByVal toPoint As Point)
+        main.PictureBox1_MouseDown(main.PictureBox1, New MouseEventArgs(MouseButtons.Left, 1, fromPoint.X, fromPoint.Y, 0))
+        main.PictureBox1_MouseMove(main.PictureBox1, New MouseEventArgs(MouseButtons.Left, 0, toPoint.X, toPoint.Y, 0))
+        main.PictureBox1_MouseUp(main.PictureBox1, New MouseEventArgs(MouseButtons.Left, 1, toPoint.X, toPoint.Y, 0))
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Lets the dialogs answered so far open and close.
+    ''' </summary>
+    Public Sub Wait(Optional ByVal milliseconds As Integer = 300)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        Do While Date.Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' The user's choice of a calibration in the toolbar's list.
+    ''' </summary>
+    Public Sub Choose(ByVal main As Main, ByVal index As Integer)
+        main.SelectCalibration.SelectedIndex = index
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.SelectCalibration.ComboBox, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' A picture loaded through File > Import Image From File.
+    ''' </summary>
+    Public Sub Import(ByVal main As Main, ByVal width As Integer, ByVal height As Integer)
+        If main.PictureBox1.Image IsNot Nothing Then Answer(Reply(DialogResult.No))
+        Answer(ChooseFile(MakePicture(width, height)))
+        main.ImportImageFromFile.PerformClick()
+    End Sub
+
     Private Sub CloseAll()
+        _answers.Clear()
+        _answered.Clear()
+        Shown.Clear()
         Global.QuaraNia.My.MyProject.Forms.Main = Nothing
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
             form.Dispose()

@@ -25,6 +25,7 @@ Public Class CaptureImages
     End Sub
     Private Sub SaveImage(stateInfo As Object)
         Me._ax.SaveStillBitmap(Me.GetFileName, 0, 0, 0, 1000)
+        RaiseEvent CapturedImage(Me, New CapturedImageEventArgs(Me.GetFileName))
         Me._counter += 1
         ' Expired is raised on every tick after the stop time until Stop disposes the timer.
         If Date.Now >= Me._expireTime Then

@@ -77,6 +77,8 @@ Partial Public Class Main
         lengthText = Messages.GetMessage("Length")
         indicationText = Messages.GetMessage("Indication")
         'Traduco i campi di testo vuoti delle stringhe delle calibrazioni
+        ' Mono's combo moves its selection up on RemoveAt but not down on Insert, so it is put back.
+        Dim selected As Integer = SelectCalibration.SelectedIndex
         For count As Integer = calibration.GetLowerBound(0) To calibration.GetUpperBound(0)
             ' Items containing "[" count as empty slots and are shown as "n. Empty", numbered from
             ' 1. This assumes one combo item per calibration row.
@@ -85,6 +87,7 @@ Partial Public Class Main
                 SelectCalibration.Items.Insert(count, (count + 1).ToString & ". " & EmptyText)
             End If
         Next
+        SelectCalibration.SelectedIndex = selected
         'Traduco le stringhe della barra dei pulsanti e dei vari tooltip texts
         TraduciStartLiveVideo()
         tsbtnSettings.ToolTipText = Messages.GetTraduzione("Settings")
@@ -193,6 +196,10 @@ Partial Public Class Main
             Objects(MeasureNumber, 1).Y = e.Y
         End If
         IsDrawing = False
+        If InCalibrationMode <> 0 Then
+            EndCalibration()
+            Exit Sub
+        End If
         If MeasureLineOn Then
             ' A zero-length object, or one drawn with no image, is discarded by giving back its
             ' slot.
@@ -524,6 +531,7 @@ Partial Public Class Main
         ' The preview is stopped before target and compressor settings are changed.
         ltmmCapture.StopCapture()
         SetDefaultFormat(outputFileName, useCompression, codecName)
+        ltmmCapture.FrameRate = frameRate
         DoCapture(2)
     End Sub
     Private Sub tsbtnCaptureVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnCaptureVideo.Click

@@ -47,6 +47,9 @@ Partial Public Class Main
         If LogoPath = "" Then LogoPath = Path.Combine(ExecutableFolder, LOGO_STAMPA)
 
         UnlockSupport.Unlock()
+        _enableRotateFilter = ltmmCapture.VideoProcessors.Find(ROTATE_FILTER) <> -1
+        If _enableRotateFilter Then UnlockSupport.UnlockRotate()
+        AddHandler SelectCalibration.ComboBox.SelectionChangeCommitted, AddressOf SelectCalibration_SelectionChangeCommitted
     End Sub
 
     Private ReadOnly Property ExecutableFolder() As String
@@ -121,8 +124,7 @@ Partial Public Class Main
         calibration(calibrationNumber, 1) = scale.ToString(CultureInfo.InvariantCulture)
         calibration(calibrationNumber, 2) = unit
 
-        SelectCalibration.Items.RemoveAt(calibrationNumber)
-        SelectCalibration.Items.Insert(calibrationNumber, calibration(calibrationNumber, 0))
+        SelectCalibration.Items(calibrationNumber) = calibration(calibrationNumber, 0)
 
         UserSettings.SetValue("Cal" + calibrationNumber.ToString(), calibration(calibrationNumber, 0))
         UserSettings.SetValue("Scale" + calibrationNumber.ToString(), calibration(calibrationNumber, 1))
