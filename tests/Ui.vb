@@ -29,6 +29,7 @@ Public Module Ui
             _queue.Add(Sub()
                            Try
                                body()
+                               If _answerFailure IsNot Nothing Then Throw New InvalidOperationException("A dialog's answer failed", _answerFailure)
                            Catch ex As Exception
                                failure = ExceptionDispatchInfo.Capture(ex)
                            Finally
@@ -72,6 +73,8 @@ Public Module Ui
     Private ReadOnly _answers As New Queue(Of Action(Of Form))
     Private ReadOnly _answered As New List(Of Form)
     Private WithEvents _timer As Windows.Forms.Timer
+    Private _answerFailure As Exception
+    Private ReadOnly _waker As New Control()
 
     ''' <summary>
     ''' Answers the next modal dialog that opens, in the order they are given.
@@ -80,13 +83,19 @@ Public Module Ui
         For Each a As Action(Of Form) In answers
             _answers.Enqueue(a)
         Next
-        If _timer Is Nothing Then _timer = New Windows.Forms.Timer() With {.Interval = 50}
+        If _timer Is Nothing Then
+            _timer = New Windows.Forms.Timer() With {.Interval = 50}
+            _waker.CreateControl()
+        End If
         _timer.Start()
     End Sub
 
     Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _timer.Tick
+        ' The timer runs on while the test does: a modal loop whose dialog was answered sees that
+        ' it is done only on its next message, which a tick alone does not give it.
         If _answers.Count = 0 Then
-            _timer.Stop()
+            _waker.BeginInvoke(New Action(Sub()
+                                          End Sub))
             Return
         End If
         For Each dialog As Form In Application.OpenForms
@@ -96,7 +105,15 @@ Public Module Ui
                 _answered.Add(dialog)
                 ' Run after the tick: a dialog the answer opens gets its own tick, which would not
                 ' come while this one runs.
-                dialog.BeginInvoke(_answers.Dequeue(), dialog)
+                Dim answer As Action(Of Form) = _answers.Dequeue()
+                dialog.BeginInvoke(New Action(Sub()
+                                                  Try
+                                                      answer(dialog)
+                                                  Catch ex As Exception
+                                                      _answerFailure = ex
+                                                      dialog.Close()
+                                                  End Try
+                                              End Sub))
                 Return
             End If
         Next
@@ -201,8 +218,10 @@ Public Module Ui
     End Sub
 
     Private Sub CloseAll()
+        If _timer IsNot Nothing Then _timer.Stop()
         _answers.Clear()
         _answered.Clear()
+        _answerFailure = Nothing
         Shown.Clear()
         Global.QuaraNia.My.MyProject.Forms.Main = Nothing
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()

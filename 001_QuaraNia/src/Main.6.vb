@@ -23,7 +23,10 @@ Partial Public Class Main
         End If
         Using frm As New FlipRotate
             If frm.ShowDialog() = DialogResult.OK Then
-                PictureBox1.Image.RotateFlip(frm.Action)
+                ' libgdiplus frees a picture already drawn when it turns it, so a copy is turned.
+                Dim turned As New Bitmap(PictureBox1.Image)
+                turned.RotateFlip(frm.Action)
+                PictureBox1.Image = turned
                 ' The measures' points belong to the picture as it was.
                 DeleteAllObjects()
                 RidimensionaPictureBox()
