@@ -103,6 +103,8 @@ Public Module Ui
             If dialog.Visible AndAlso dialog.Modal AndAlso Not _answered.Contains(dialog) Then
                 _answered.Clear()
                 _answered.Add(dialog)
+                ' Mono shows its file dialogs in one form, so a closed dialog may come again.
+                AddHandler dialog.VisibleChanged, Sub() If Not dialog.Visible Then _answered.Remove(dialog)
                 ' Run after the tick: a dialog the answer opens gets its own tick, which would not
                 ' come while this one runs.
                 Dim answer As Action(Of Form) = _answers.Dequeue()
