@@ -184,7 +184,13 @@ Namespace AxLTMMLib
             End Using
             For i As Integer = 0 To _selectedVideoProcessors.Count - 1
                 Dim rotate As LMVRotateLib.LMVRotate = TryCast(_selectedVideoProcessors.Item(i), LMVRotateLib.LMVRotate)
-                If rotate IsNot Nothing Then frame.RotateFlip(rotate.RotateFlipType)
+                If rotate IsNot Nothing Then
+                    ' libgdiplus flips a bitmap in 24 bits only: a copy in 24 bits is turned.
+                    Dim drawn As Bitmap = frame
+                    frame = drawn.Clone(New Rectangle(Point.Empty, drawn.Size), Imaging.PixelFormat.Format24bppRgb)
+                    drawn.Dispose()
+                    frame.RotateFlip(rotate.RotateFlipType)
+                End If
             Next
             Return frame
         End Function

@@ -1,13 +1,15 @@
 ' Stand-in for the EZTwain TWAIN scanner library and a scanner behind it, which this machine does
-' not have. Its one source is always there; acquiring draws a page and hands it to the clipboard,
-' as the driver does.
+' not have. Its one source is chosen, or not, in a message box as in the TWAIN source dialog; a scan,
+' unless cancelled, draws a page and hands it to the clipboard, as the driver does.
 Public Module eztwain
 
     Public Function TWAIN_SelectImageSource(ByVal hwnd As Integer) As Short
-        Return 1
+        If MessageBox.Show("Stand-in Scanner", "Select Source", MessageBoxButtons.OKCancel) = DialogResult.OK Then Return 1
+        Return 0
     End Function
 
     Public Function TWAIN_AcquireToClipboard(ByVal hwnd As Integer, ByVal wPixTypes As UInteger) As Short
+        If MessageBox.Show("Scan a page", "Stand-in Scanner", MessageBoxButtons.OKCancel) <> DialogResult.OK Then Return 0
         Dim page As New Bitmap(850, 1100)
         Using g As Graphics = Graphics.FromImage(page)
             g.Clear(Color.White)

@@ -55,8 +55,20 @@ Public Class MeasureTests
                    main.tsbtnRotate.PerformClick()
                    Assert.Equal(New Size(300, 400), main.PictureBox1.Image.Size)
                    Assert.Empty(main.lstMeasures.Items)
+                   ' The black bar, 4 pixels high at mid height, is a column left of the middle
+                   ' after the turn.
+                   Assert.Equal(Color.Black.ToArgb(), Pixel(main, 148, 200))
                End Sub)
     End Sub
+
+    ' The picture's pixel, read from a saved copy: libgdiplus crashes on a picture it shows.
+    Private Shared Function Pixel(ByVal main As Main, ByVal x As Integer, ByVal y As Integer) As Integer
+        Dim saved As String = Path.Combine(Path.GetTempPath(), "quarania-shown.bmp")
+        main.PictureBox1.Image.Save(saved, Imaging.ImageFormat.Bmp)
+        Using picture As New Bitmap(saved)
+            Return picture.GetPixel(x, y).ToArgb()
+        End Using
+    End Function
 
     <Fact>
     Public Sub FlipRotateWithoutPictureSaysNoData()

@@ -4,10 +4,10 @@ Public Class CaptureImagesSetup
     Public ReadOnly Property Folder() As String
         Get
             Dim path = Me.txtFolder.Text
-            ' CaptureImages joins the folder and file name directly, so the path must end in a
-            ' backslash.
-            If path.Substring((path.Length - 1), 1) <> "\" Then
-                path += "\"
+            ' CaptureImages joins the folder and file name directly, so the path must end in the
+            ' directory separator.
+            If path.Substring((path.Length - 1), 1) <> IO.Path.DirectorySeparatorChar Then
+                path += IO.Path.DirectorySeparatorChar
             End If
             Return path
         End Get
