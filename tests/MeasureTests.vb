@@ -161,13 +161,7 @@ Public Class MeasureTests
     Private Shared Function RedPixels(ByVal main As Main) As Integer
         Using shot As New Bitmap(main.PictureBox1.Width, main.PictureBox1.Height)
             main.PictureBox1.DrawToBitmap(shot, New Rectangle(Point.Empty, shot.Size))
-            Dim count As Integer = 0
-            For x As Integer = 0 To shot.Width - 1
-                For y As Integer = 0 To shot.Height - 1
-                    If shot.GetPixel(x, y).ToArgb() = Color.Red.ToArgb() Then count += 1
-                Next
-            Next
-            Return count
+            Return Ui.Pixels(shot, Function(c) c.ToArgb() = Color.Red.ToArgb())
         End Using
     End Function
 

@@ -155,14 +155,7 @@ Public Class ReportTests
     End Function
 
     Private Shared Function Pixels(ByVal page As PreviewPageInfo, ByVal match As Func(Of Color, Boolean)) As Integer
-        Dim image As Bitmap = CType(page.Image, Bitmap)
-        Dim count As Integer = 0
-        For x As Integer = 0 To image.Width - 1 Step 2
-            For y As Integer = 0 To image.Height - 1 Step 2
-                If match(image.GetPixel(x, y)) Then count += 1
-            Next
-        Next
-        Return count
+        Return Ui.Pixels(CType(page.Image, Bitmap), match)
     End Function
 
     <Fact>

@@ -219,6 +219,16 @@ Public Module Ui
         main.ImportImageFromFile.PerformClick()
     End Sub
 
+    Public Function Pixels(ByVal image As Bitmap, ByVal match As Func(Of Color, Boolean)) As Integer
+        Dim count As Integer = 0
+        For x As Integer = 0 To image.Width - 1
+            For y As Integer = 0 To image.Height - 1
+                If match(image.GetPixel(x, y)) Then count += 1
+            Next
+        Next
+        Return count
+    End Function
+
     Private Sub CloseAll()
         If _timer IsNot Nothing Then _timer.Stop()
         _answers.Clear()
