@@ -74,6 +74,7 @@ Public Module Ui
     Private ReadOnly _answered As New List(Of Form)
     Private WithEvents _timer As Windows.Forms.Timer
     Private _answerFailure As Exception
+    Private _seen As Form
     Private ReadOnly _waker As New Control()
 
     ''' <summary>
@@ -101,6 +102,13 @@ Public Module Ui
         For Each dialog As Form In Application.OpenForms
             ' The same dialog is not answered twice in a row: it stays open while its answer runs.
             If dialog.Visible AndAlso dialog.Modal AndAlso Not _answered.Contains(dialog) Then
+                ' A dialog is answered on the tick after the one that first sees it, once it has
+                ' settled: Mono's file dialog fills its view after it shows.
+                If dialog IsNot _seen Then
+                    _seen = dialog
+                    Return
+                End If
+                _seen = Nothing
                 _answered.Clear()
                 _answered.Add(dialog)
                 ' Mono shows its file dialogs in one form, so a closed dialog may come again.
@@ -153,7 +161,8 @@ Public Module Ui
     ''' </summary>
     Public Function ChooseFile(ByVal fileName As String, Optional ByVal filter As Integer = 0) As Action(Of Form)
         Return Sub(dialog)
-                   Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList AndAlso c.Items.Count > 0).SelectedIndex = filter
+                   Dim types As ComboBox = Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle = ComboBoxStyle.DropDownList AndAlso c.Items.Count > 0)
+                   If types.SelectedIndex <> filter Then types.SelectedIndex = filter
                    Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox)).Text = fileName
                    Find(Of Button)(dialog, Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
                End Sub
@@ -234,6 +243,7 @@ Public Module Ui
         _answers.Clear()
         _answered.Clear()
         _answerFailure = Nothing
+        _seen = Nothing
         Shown.Clear()
         Global.QuaraNia.My.MyProject.Forms.Main = Nothing
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
