@@ -56,8 +56,13 @@ Public Class MeasureTests
                    Assert.Equal(New Size(300, 400), main.PictureBox1.Image.Size)
                    Assert.Empty(main.lstMeasures.Items)
                    ' The black bar, 4 pixels high at mid height, is a column left of the middle
-                   ' after the turn.
+                   ' after the turn; a horizontal flip moves it right.
                    Assert.Equal(Color.Black.ToArgb(), Pixel(main, 148, 200))
+                   Assert.Equal(Color.White.ToArgb(), Pixel(main, 151, 200))
+                   Ui.Answer(Ui.Press("OK"))
+                   main.tsmniRotate.PerformClick()
+                   Assert.Equal(Color.Black.ToArgb(), Pixel(main, 151, 200))
+                   Assert.Equal(Color.White.ToArgb(), Pixel(main, 148, 200))
                End Sub)
     End Sub
 

@@ -23,16 +23,45 @@ Partial Public Class Main
         End If
         Using frm As New FlipRotate
             If frm.ShowDialog() = DialogResult.OK Then
-                ' libgdiplus frees a picture already drawn when it turns it, so a copy is turned.
-                Dim turned As New Bitmap(PictureBox1.Image)
-                turned.RotateFlip(frm.Action)
-                PictureBox1.Image = turned
+                PictureBox1.Image = Turned(PictureBox1.Image, frm.Action)
                 ' The measures' points belong to the picture as it was.
                 DeleteAllObjects()
                 RidimensionaPictureBox()
             End If
         End Using
     End Sub
+
+    ''' <summary>
+    ''' A copy of the image, turned as the action says. libgdiplus frees a picture already drawn
+    ''' when it turns it in place, and flips none in 32 bits, so the copy is drawn turned: the
+    ''' image's top left, top right and bottom left corners go where the action puts them.
+    ''' </summary>
+    Private Shared Function Turned(ByVal image As Image, ByVal action As RotateFlipType) As Bitmap
+        Dim w As Integer = image.Width, h As Integer = image.Height
+        Dim corners() As Point
+        Select Case action
+            Case RotateFlipType.Rotate90FlipNone
+                corners = {New Point(h, 0), New Point(h, w), New Point(0, 0)}
+            Case RotateFlipType.Rotate180FlipNone
+                corners = {New Point(w, h), New Point(0, h), New Point(w, 0)}
+            Case RotateFlipType.Rotate270FlipNone
+                corners = {New Point(0, w), New Point(0, 0), New Point(h, w)}
+            Case RotateFlipType.RotateNoneFlipX
+                corners = {New Point(w, 0), New Point(0, 0), New Point(w, h)}
+            Case Else
+                corners = {New Point(0, h), New Point(w, h), New Point(0, 0)}
+        End Select
+        Dim result As Bitmap
+        If action = RotateFlipType.Rotate90FlipNone OrElse action = RotateFlipType.Rotate270FlipNone Then
+            result = New Bitmap(h, w)
+        Else
+            result = New Bitmap(w, h)
+        End If
+        Using g As Graphics = Graphics.FromImage(result)
+            g.DrawImage(image, corners)
+        End Using
+        Return result
+    End Function
 
     Private Sub SelectSourceAndCapture_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsmiSelectSourceAndCapture.Click, CaptureToolStripMenuItem.Click
         SelectSource()
