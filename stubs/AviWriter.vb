@@ -22,12 +22,6 @@ Namespace AxLTMMLib
             _moviStart = _writer.BaseStream.Position - 4
         End Sub
 
-        Public ReadOnly Property FrameCount As Integer
-            Get
-                Return _offsets.Count
-            End Get
-        End Property
-
         ' Writes as many frames as the time since the start asks for at the frame rate.
         Public Sub WriteDueFrames(ByVal getFrame As Func(Of Bitmap))
             Dim due As Integer = CInt(Math.Floor((Date.Now - _started).TotalSeconds * _rate)) + 1

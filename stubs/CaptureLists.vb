@@ -34,9 +34,6 @@ Namespace AxLTMMLib
             Return Names.FindIndex(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        Public Sub Refresh()
-        End Sub
-
         Protected Sub AddEntry(ByVal name As String, ByVal entry As T, ByVal index As Integer)
             index = Math.Max(0, Math.Min(index, Entries.Count))
             Entries.Insert(index, entry)
