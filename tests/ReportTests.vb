@@ -174,6 +174,43 @@ Public Class ReportTests
                End Sub)
     End Sub
 
+    ' Prints on the PDF printer that .ci/run sets up and gives page 1 as cups-pdf wrote it. Under
+    ' Mono a page is written out only after PrintPage has returned.
+    Private Shared Function PrintedOnPaper(ByVal main As Main) As Bitmap
+        Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before As String() = If(Directory.Exists(folder), Directory.GetFiles(folder), New String() {})
+        Ui.Answer(Ui.Press("OK"))
+        main.PrintRe.PerformClick()
+        Dim pdf As String = Nothing
+        Dim length As Long = -1
+        For attempt As Integer = 1 To 60
+            Ui.Wait(500)
+            If pdf Is Nothing AndAlso Directory.Exists(folder) Then pdf = Directory.GetFiles(folder).Except(before).FirstOrDefault()
+            If pdf IsNot Nothing AndAlso New FileInfo(pdf).Length = length Then Exit For
+            If pdf IsNot Nothing Then length = New FileInfo(pdf).Length
+        Next
+        Dim png As String = Path.Combine(Path.GetTempPath(), "quarania-page.png")
+        Using gs As Diagnostics.Process = Diagnostics.Process.Start("gs", "-q -dSAFER -dBATCH -dNOPAUSE -sDEVICE=png16m -r100 -dFirstPage=1 -dLastPage=1 -sOutputFile=" & png & " """ & pdf & """")
+            gs.WaitForExit()
+        End Using
+        Using page As New Bitmap(png)
+            Return New Bitmap(page)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub APrintedPageKeepsThePictureAndItsMeasures()
+        Ui.Run(Sub()
+                   Dim main As Main = Measured()
+                   Dim red As Func(Of Color, Boolean) = Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60
+                   For i As Integer = 1 To 4
+                       Assert.True(Ui.Pixels(PrintedOnPaper(main), red) > 20)
+                   Next
+                   main = Reopened(Saved(main))
+                   Assert.True(Ui.Pixels(PrintedOnPaper(main), red) > 20)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub PrintWithoutPictureSaysSo()
         Ui.Run(Sub()

@@ -135,6 +135,10 @@ Partial Public Class Main
 
 #Region "Stampa Report"
 
+    ' Under Mono a page is written out after PrintPage returns, so the pictures it draws are kept
+    ' until the print job ends.
+    Private ReadOnly _printedImages As New List(Of Image)
+
     ''' <summary>
     ''' On every page: the logo, when its file exists, and the report's title beside it.
     ''' </summary>
@@ -144,11 +148,11 @@ Partial Public Class Main
         Dim left As Single = e.MarginBounds.Left
 
         If File.Exists(LogoPath) Then
-            Using logo As Image = Image.FromFile(LogoPath)
-                Dim width As Single = logo.Width * height / logo.Height
-                e.Graphics.DrawImage(logo, left, position, width, height)
-                left += width + Me.GetRowHeight(e.MarginBounds)
-            End Using
+            Dim logo As Image = Image.FromFile(LogoPath)
+            _printedImages.Add(logo)
+            Dim width As Single = logo.Width * height / logo.Height
+            e.Graphics.DrawImage(logo, left, position, width, height)
+            left += width + Me.GetRowHeight(e.MarginBounds)
         End If
 
         Using font As New Font(Windows.Forms.Control.DefaultFont.FontFamily, 14, FontStyle.Bold)
@@ -174,18 +178,25 @@ Partial Public Class Main
     ''' than the rest of the page.
     ''' </summary>
     Private Function PrintImage(ByVal position As Single, ByVal e As PrintPageEventArgs) As Single
-        Using image As Image = CType(PictureBox1.Image.Clone(), Image)
-            InserisciLineeInImmagine(image)
-            Dim width As Single = e.MarginBounds.Width
-            Dim height As Single = image.Height * width / image.Width
-            If height > e.MarginBounds.Bottom - position Then
-                height = e.MarginBounds.Bottom - position
-                width = image.Width * height / image.Height
-            End If
-            e.Graphics.DrawImage(image, e.MarginBounds.Left, position, width, height)
-            Return position + height + Me.GetRowHeight(e.MarginBounds)
-        End Using
+        Dim image As Image = CType(PictureBox1.Image.Clone(), Image)
+        _printedImages.Add(image)
+        InserisciLineeInImmagine(image)
+        Dim width As Single = e.MarginBounds.Width
+        Dim height As Single = image.Height * width / image.Width
+        If height > e.MarginBounds.Bottom - position Then
+            height = e.MarginBounds.Bottom - position
+            width = image.Width * height / image.Height
+        End If
+        e.Graphics.DrawImage(image, e.MarginBounds.Left, position, width, height)
+        Return position + height + Me.GetRowHeight(e.MarginBounds)
     End Function
+
+    Private Sub PrintDocument1_EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.EndPrint
+        For Each image As Image In _printedImages
+            image.Dispose()
+        Next
+        _printedImages.Clear()
+    End Sub
 
 #End Region
 
