@@ -254,6 +254,9 @@ Public Class LiveTests
                    Dim camera As AxltmmCaptureCtrl = Capture(main)
                    main.tsbtnFullScreen.PerformClick()
                    Assert.IsType(Of FullScreenForm)(camera.Parent)
+                   ' A 640x480 frame on the 1280x1024 screen: the full width, centred in height.
+                   Dim screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
+                   Assert.Equal(New Rectangle(0, (screen.Height - screen.Width * 3 \ 4) \ 2, screen.Width, screen.Width * 3 \ 4), camera.RectangleToScreen(camera.ClientRectangle))
                    GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(camera, New Object() {EventArgs.Empty})
                    Assert.Same(main.pnlContent, camera.Parent)
                End Sub)

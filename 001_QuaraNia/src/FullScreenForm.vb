@@ -25,8 +25,10 @@ Public Class FullScreenForm
         ' Saved before adding the control here, because adding it moves it out of its old parent.
         _oldContent = _capture.Parent
         _form.Controls.Add(_capture)
-        ' Shown before sizing, because Ridimensiona uses the form's maximized size.
+        ' Ridimensiona measures the form, so it takes the bounds of its screen first: Mono gives a
+        ' maximized form its size later, or never without a window manager.
         _form.Visible = True
+        _form.Bounds = Screen.FromControl(_form).Bounds
 
         Ridimensiona(GetImageSize())
 
