@@ -146,6 +146,9 @@ Public Class ReportTests
                End Sub)
     End Sub
 
+    ' The colour of the report's measures.
+    Private Shared ReadOnly Red As Func(Of Color, Boolean) = Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60
+
     Private Shared Function Printed(ByVal main As Main) As PreviewPageInfo()
         Dim preview As New PreviewPrintController()
         main.PrintDocument1.PrintController = preview
@@ -165,12 +168,11 @@ Public Class ReportTests
                    main.txtComments.Text = String.Join(vbCrLf, Enumerable.Range(1, 60).Select(Function(i) "comment line " & i))
                    Dim pages As PreviewPageInfo() = Printed(main)
                    Assert.True(pages.Length >= 2)
-                   Dim red As Func(Of Color, Boolean) = Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60
-                   Assert.True(Pixels(pages(0), red) > 20)
-                   Assert.Equal(0, Pixels(pages(1), red))
+                   Assert.True(Pixels(pages(0), Red) > 20)
+                   Assert.Equal(0, Pixels(pages(1), Red))
                    Assert.True(Pixels(pages(1), Function(c) c.GetBrightness() < 0.5) > 100)
                    ' A second printout starts again from the first page.
-                   Assert.True(Pixels(Printed(main)(0), red) > 20)
+                   Assert.True(Pixels(Printed(main)(0), Red) > 20)
                End Sub)
     End Sub
 
@@ -202,12 +204,11 @@ Public Class ReportTests
     Public Sub APrintedPageKeepsThePictureAndItsMeasures()
         Ui.Run(Sub()
                    Dim main As Main = Measured()
-                   Dim red As Func(Of Color, Boolean) = Function(c) c.R > 200 AndAlso c.G < 60 AndAlso c.B < 60
                    For i As Integer = 1 To 4
-                       Assert.True(Ui.Pixels(PrintedOnPaper(main), red) > 20)
+                       Assert.True(Ui.Pixels(PrintedOnPaper(main), Red) > 20)
                    Next
                    main = Reopened(Saved(main))
-                   Assert.True(Ui.Pixels(PrintedOnPaper(main), red) > 20)
+                   Assert.True(Ui.Pixels(PrintedOnPaper(main), Red) > 20)
                End Sub)
     End Sub
 
