@@ -97,11 +97,11 @@ Public Class LiveTests
         Return path
     End Function
 
-    Private Shared Sub CaptureImages(ByVal main As Main, ByVal folder As String, ByVal stopAfter As String)
+    Private Shared Sub CaptureImages(ByVal main As Main, ByVal folder As String, ByVal stopAfter As String, Optional ByVal interval As String = "3")
         Ui.Answer(Ui.Press("OK", Sub(dialog)
                                      Dim setup As CaptureImagesSetup = CType(dialog, CaptureImagesSetup)
                                      setup.txtFolder.Text = folder
-                                     setup.txtInterval.Text = "3"
+                                     setup.txtInterval.Text = interval
                                      setup.txtStopCapture.Text = stopAfter
                                  End Sub))
         main.tsbtnCaptureImages.PerformClick()
@@ -124,6 +124,23 @@ Public Class LiveTests
                    End Using
                    Ui.Wait(500)
                    Assert.Equal(files.Length, Directory.GetFiles(target, "0*.bmp").Length)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CaptureImagesGivesEachImageItsOwnNumberWhileTheWindowIsBusy()
+        Ui.Run(Sub()
+                   Dim main As Main = Live()
+                   Dim target As String = Folder()
+                   CaptureImages(main, target, "60", "1")
+                   Ui.Wait(150)
+                   Threading.Thread.Sleep(1000)
+                   Ui.Wait(500)
+                   main.tsbtnStop.PerformClick()
+                   Ui.Wait(300)
+                   Dim numbers As Integer() = Directory.GetFiles(target, "0*.bmp").Select(Function(f) Integer.Parse(IO.Path.GetFileNameWithoutExtension(f))).OrderBy(Function(n) n).ToArray()
+                   Assert.True(numbers.Length > 8)
+                   Assert.Equal(Enumerable.Range(5, numbers.Length), numbers)
                End Sub)
     End Sub
 
@@ -243,6 +260,13 @@ Public Class LiveTests
                    End Using
                    Using setup As New GridSetup(Nothing)
                        Assert.Null(setup.GridInfo)
+                       ' Rows that are no whole number keep the dialog open.
+                       setup.Show()
+                       setup.rbtGrid.Checked = True
+                       setup.txtRows.Text = "two"
+                       setup.txtCols.Text = "2"
+                       setup.btnOk.PerformClick()
+                       Assert.NotEqual(DialogResult.OK, setup.DialogResult)
                    End Using
                End Sub)
     End Sub
@@ -250,15 +274,20 @@ Public Class LiveTests
     <Fact>
     Public Sub FullScreenTakesThePreviewAndAClickGivesItBack()
         Ui.Run(Sub()
-                   Dim main As Main = Live()
+                   Dim main As Main = Grid(Live(), False)
                    Dim camera As AxltmmCaptureCtrl = Capture(main)
                    main.tsbtnFullScreen.PerformClick()
                    Assert.IsType(Of FullScreenForm)(camera.Parent)
+                   Dim fullScreen As Control = camera.Parent
                    ' A 640x480 frame on the 1280x1024 screen: the full width, centred in height.
                    Dim screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
                    Assert.Equal(New Rectangle(0, (screen.Height - screen.Width * 3 \ 4) \ 2, screen.Width, screen.Width * 3 \ 4), camera.RectangleToScreen(camera.ClientRectangle))
                    GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(camera, New Object() {EventArgs.Empty})
                    Assert.Same(main.pnlContent, camera.Parent)
+                   ' The grid shown over the full screen is let go with it.
+                   Dim resize As Object = GetType(Control).GetField("ResizeEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                   Dim events As ComponentModel.EventHandlerList = GetType(ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(fullScreen)
+                   Assert.Null(events(resize))
                End Sub)
     End Sub
 

@@ -24,13 +24,16 @@ Public Class CaptureImages
         Me._timer.Dispose()
     End Sub
     Private Sub SaveImage(stateInfo As Object)
-        Me._ax.SaveStillBitmap(Me.GetFileName, 0, 0, 0, 1000)
-        RaiseEvent CapturedImage(Me, New CapturedImageEventArgs(Me.GetFileName))
-        Me._counter += 1
-        ' Expired is raised on every tick after the stop time until Stop disposes the timer.
-        If Date.Now >= Me._expireTime Then
-            RaiseEvent Expired(Me, EventArgs.Empty)
-        End If
+        ' A tick that comes while the last one still runs waits for it, so each takes its own number.
+        SyncLock Me
+            Me._ax.SaveStillBitmap(Me.GetFileName, 0, 0, 0, 1000)
+            RaiseEvent CapturedImage(Me, New CapturedImageEventArgs(Me.GetFileName))
+            Me._counter += 1
+            ' Expired is raised on every tick after the stop time until Stop disposes the timer.
+            If Date.Now >= Me._expireTime Then
+                RaiseEvent Expired(Me, EventArgs.Empty)
+            End If
+        End SyncLock
     End Sub
     Private Function GetFileName() As String
         ' Folder must already end in a backslash. A counter of 42 gives "00000042.bmp".

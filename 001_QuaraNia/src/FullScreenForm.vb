@@ -42,12 +42,14 @@ Public Class FullScreenForm
 
     Private Shared Sub Nascondi()
         RemoveHandler _capture.ClickEvent, AddressOf FullScreenForm_Click
-        _oldContent.Controls.Add(_capture)
-        ' The original parent must sit on a Main form, or the cast fails.
-        CType(_oldContent.FindForm(), Main).RidimensionaAnteprima()
+        ' The grid is closed while the preview is still here: closing, it lets go of the form the
+        ' preview is on.
         If _gridForm IsNot Nothing Then
             _gridForm.Close()
         End If
+        _oldContent.Controls.Add(_capture)
+        ' The original parent must sit on a Main form, or the cast fails.
+        CType(_oldContent.FindForm(), Main).RidimensionaAnteprima()
         _form.Visible = False
     End Sub
 

@@ -167,12 +167,13 @@ Public Class GridSetup
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        ' Rows, Cols and Circles parse these boxes as whole numbers.
         If Me.rbtGrid.Checked Then
-            If Me.txtRows.Text.Length = 0 Then Exit Sub
-            If Me.txtCols.Text.Length = 0 Then Exit Sub
+            If Not Integer.TryParse(Me.txtRows.Text, 0) Then Exit Sub
+            If Not Integer.TryParse(Me.txtCols.Text, 0) Then Exit Sub
         End If
         If Me.rbtCircularGrid.Checked Then
-            If Me.txtCircles.Text.Length = 0 Then Exit Sub
+            If Not Integer.TryParse(Me.txtCircles.Text, 0) Then Exit Sub
         End If
         ' btnOk has no DialogResult of its own, so this line is the only way it closes the dialog.
         ' Leaving earlier keeps the dialog open.
