@@ -54,7 +54,8 @@ Public Class CaptureImagesSetup
             Exit Sub
         End If
         Dim value As Integer = 0
-        If Me.txtInterval.Text.Length = 0 OrElse Not Integer.TryParse(Me.txtInterval.Text, value) Then
+        ' The interval is the capture timer's period, which must be at least 1.
+        If Me.txtInterval.Text.Length = 0 OrElse Not Integer.TryParse(Me.txtInterval.Text, value) OrElse value < 1 Then
             MessageBox.Show(Messages.GetMessageIntervalNotValid(), MyLibrary.GetAssemblyTitle(), MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.txtInterval.Focus()
             Exit Sub

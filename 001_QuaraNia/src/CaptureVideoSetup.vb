@@ -109,8 +109,10 @@ Public Class CaptureVideoSetup
             cboCodec.Focus()
             Return
         End If
-        ' This only checks that the text parses; LifeTime parses it again.
-        If (txtStopCapture.Text Is Nothing) OrElse (txtStopCapture.Text.Length = 0) OrElse (Not Integer.TryParse(txtStopCapture.Text, 0)) Then
+        ' LifeTime parses the text again: its milliseconds, the stop timer's interval, must be at
+        ' least 1 and fit in an Integer.
+        Dim stopTime As Integer
+        If (txtStopCapture.Text Is Nothing) OrElse (txtStopCapture.Text.Length = 0) OrElse (Not Integer.TryParse(txtStopCapture.Text, stopTime)) OrElse stopTime < 1 OrElse CLng(stopTime) * If(cboUnitMeasureStop.SelectedIndex = 1, 60000, 1000) > Integer.MaxValue Then
             MessageBox.Show(Messages.GetMessageStopCaptureNotValid(), MyLibrary.GetAssemblyTitle(), MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtStopCapture.Focus()
             Return

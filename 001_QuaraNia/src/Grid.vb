@@ -27,7 +27,7 @@ Public Class Grid
         End If
 
         ' Both the control and its form are watched, because moving either shifts the screen
-        ' position. All four handlers are removed on closing.
+        ' position. All four handlers are removed on closing, and the pen is let go.
         AddHandler _control.FindForm.Move, AddressOf DimensionaPosizionaGrid
         AddHandler _control.FindForm.Resize, AddressOf DimensionaPosizionaGrid
         AddHandler _control.Move, AddressOf DimensionaPosizionaGrid
@@ -127,6 +127,7 @@ Public Class Grid
         RemoveHandler _control.FindForm.Resize, AddressOf DimensionaPosizionaGrid
         RemoveHandler _control.Move, AddressOf DimensionaPosizionaGrid
         RemoveHandler _control.Resize, AddressOf DimensionaPosizionaGrid
+        _pen.Dispose()
     End Sub
 
     Private Sub Grid_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

@@ -193,11 +193,15 @@ Partial Public Class Main
         bwScrivi.Write(br.ReadBytes(i))   'legge i dati
 
         'legge i dati e li mette nella PictureBox
-        PictureBox1.Image = System.Drawing.Bitmap.FromStream(New MemoryStream(br.ReadBytes(fs2.Length)))
-        br.Close()
-        fs2.Close()
-        bwScrivi.Close()
-        FS.Close()
+        ' The files are closed also when the image can't be read, so that the next report opens.
+        Try
+            PictureBox1.Image = System.Drawing.Bitmap.FromStream(New MemoryStream(br.ReadBytes(fs2.Length)))
+        Finally
+            br.Close()
+            fs2.Close()
+            bwScrivi.Close()
+            FS.Close()
+        End Try
         RidimensionaPictureBox()
 
         '2°
@@ -323,8 +327,6 @@ Partial Public Class Main
     End Sub
 
     Private Sub SaveReportAs(ByVal fn As String)
-        Dim fs As FileStream = New FileStream(fn, FileMode.OpenOrCreate)
-        Dim bw As BinaryWriter = New BinaryWriter(fs)
         Dim StrEng As String
 
         StrEng = Messages.GetMessage("msg16")
@@ -333,6 +335,9 @@ Partial Public Class Main
 
         If Not PictureBox1.Image Is Nothing Then
 
+            ' Create empties a file saved over, so no bytes of a longer report stay behind.
+            Dim fs As FileStream = New FileStream(fn, FileMode.Create)
+            Dim bw As BinaryWriter = New BinaryWriter(fs)
             SaveText()
             SaveImage()
 
@@ -547,6 +552,7 @@ Partial Public Class Main
 
             Next m
         End If
+        g.Dispose()
 
     End Sub
 
@@ -602,6 +608,7 @@ Partial Public Class Main
 
 
                 End Select
+                image.Dispose()
             End If
 
         Else
@@ -797,7 +804,10 @@ Partial Public Class Main
             ' Existing measures are cleared before the new image replaces the old one, so their
             ' coordinates are never applied to it.
             DeleteAllObjects()
+            ' The picture before lets go of its file once the new one is shown.
+            Dim previous As Image = PictureBox1.Image
             PictureBox1.Image = Image.FromFile(OpenImageFile.FileName)
+            If previous IsNot Nothing Then previous.Dispose()
             RidimensionaPictureBox()
 
         Else

@@ -224,6 +224,12 @@ Partial Public Class Main
                     lstMeasures.EndUpdate()
                 End If
             End If
+            ' A line that got no entry, with no usable calibration, gives back its slot too, so
+            ' that each entry's position in the list stays its object's index.
+            If lstMeasures.Items.Count <= MeasureNumber Then
+                MeasureNumber -= 1
+                PictureBox1.Refresh()
+            End If
         End If
         If IndicateOn Then
             If (Objects(MeasureNumber, 0) = Objects(MeasureNumber, 1)) Or PictureBox1.Image Is Nothing Then
@@ -251,7 +257,7 @@ Partial Public Class Main
                     ' each pass.
                     PenObjects.StartCap = LineCap.NoAnchor
                     PenObjects.EndCap = LineCap.NoAnchor
-                    ' The highlight assumes list position s matches object index s.
+                    ' List position s is object index s.
                     If s = lstMeasures.SelectedIndex Then
                         PenObjects.Width = 4
                         g.DrawLine(PenObjects, ratio * Objects(s, 0).X, ratio * _
@@ -384,6 +390,8 @@ Partial Public Class Main
     Private Sub HideAnteprimaLive()
         tsbtnShowLiveVideo.Checked = False
         AbilitaPulsantiStandard()
+        ' The device is let go; showing live video again starts it anew.
+        ltmmCapture.StopCapture()
         ltmmCapture.Preview = False
         ltmmCapture.Visible = False
         PictureBox1.Visible = True
@@ -538,9 +546,10 @@ Partial Public Class Main
         Using frm As New CaptureVideoSetup(ltmmCapture)
             If frm.ShowDialog() = DialogResult.OK Then
                 StartVideoCapture(frm.FileName, frm.UseCompression, frm.Codec, CInt(frm.FrameRate))
-                ' A Windows Forms Timer interval is in milliseconds.
+                ' A Windows Forms Timer interval is in milliseconds. A capture that failed to start
+                ' has nothing to stop.
                 tmrStopVideo.Interval = frm.LifeTime
-                tmrStopVideo.Start()
+                If _captureVideo Then tmrStopVideo.Start()
             End If
         End Using
     End Sub
@@ -555,9 +564,8 @@ Partial Public Class Main
         periodIndex = 0
         streamType = ltmmCapture.VideoCaptureStreamType
         If streamType = "{E436EB83-524F-11CE-9F53-0020AF0BA770}" Then
-            ' This branch builds the name from the current TargetFile, not from the fileName
-            ' argument.
-            tempFileName = ltmmCapture.TargetFile
+            ' The MPEG-2 stream is recorded under the chosen name with the extension "mpg".
+            tempFileName = fileName
             ' Only the extension is replaced. Example: "clip.avi" gives periodIndex 5 and becomes
             ' "clip.mpg". With no period, LastIndexOf returns -1, so the name becomes just "mpg".
             periodIndex = (tempFileName.LastIndexOf(".")) + 1
@@ -594,6 +602,8 @@ Partial Public Class Main
             ltmmCapture.StartCapture(nMode)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+            ' Back to the preview, as after a capture.
+            StopCaptureImagesOrVideo()
         End Try
     End Sub
     Private Function GetGridInfo() As GridInfo
