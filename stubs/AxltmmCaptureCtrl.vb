@@ -1,6 +1,6 @@
 ' Stand-in for LEAD's Multimedia capture control (AxLTMMLib.AxltmmCaptureCtrl) with a camera
 ' behind it, which this machine does not have. It offers two cameras, a few frame sizes, two
-' compressors and a rotate filter through 002_LTMMLib's interfaces; its frames are drawn: a moving
+' compressors and a rotate filter through LTMMLib's interfaces; its frames are drawn: a moving
 ' pattern with the camera's name, the size and the time. The preview shows them on the control, a
 ' still is the current frame, and a capture records them at FrameRate into TargetFile as an
 ' uncompressed AVI until StopCapture.

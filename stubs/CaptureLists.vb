@@ -1,5 +1,5 @@
 ' The stand-in capture control's lists (see AxltmmCaptureCtrl.vb): devices, frame sizes,
-' compressors and processors, through 002_LTMMLib's interfaces.
+' compressors and processors, through LTMMLib's interfaces.
 Imports LTMMLib
 
 Namespace AxLTMMLib
