@@ -12,7 +12,7 @@ namespace LTMMLib {
     /// </summary>
     [ComImport]
     [Guid("001610B6-B1BA-11CE-ABC6-F5B2E79D9E3F")]
-    [TypeLibType((short)4160)]
+    [TypeLibType(4160)]
     public interface IltmmConvertCtrl : IltmmConvertCtrl12 {
         /// <summary>
         /// The DispId values must match the type library. Late-bound callers use them, so they stay
@@ -120,7 +120,7 @@ namespace LTMMLib {
     /// and with the same DispIds that the later interfaces repeat at the start of their layout.
     /// </summary>
     [ComImport]
-    [TypeLibType((short)4160)]
+    [TypeLibType(4160)]
     [Guid("00161013-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmConvertCtrl1 {
         [MethodImpl(MethodImplOptions.InternalCall)]
@@ -149,7 +149,7 @@ namespace LTMMLib {
     /// file members.
     /// </summary>
     [ComImport]
-    [TypeLibType((short)4160)]
+    [TypeLibType(4160)]
     [Guid("001610A0-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmConvertCtrl10 : IltmmConvertCtrl9 {
         /// <summary>
@@ -230,7 +230,7 @@ namespace LTMMLib {
     /// </summary>
     [ComImport]
     [Guid("001610A4-B1BA-11CE-ABC6-F5B2E79D9E3F")]
-    [TypeLibType((short)4160)]
+    [TypeLibType(4160)]
     public interface IltmmConvertCtrl11 : IltmmConvertCtrl10 {
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(5)]
@@ -313,7 +313,7 @@ namespace LTMMLib {
     /// own. Any new member belongs after CloseLogFile, both here and in IltmmConvertCtrl.
     /// </summary>
     [ComImport]
-    [TypeLibType((short)4160)]
+    [TypeLibType(4160)]
     [Guid("001610B0-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmConvertCtrl12 : IltmmConvertCtrl11 {
         /// <summary>

@@ -10,7 +10,7 @@ namespace LTMMLib
     /// through IDispatch. For ComImport interfaces the order of the declared methods fixes the
     /// vtable slots, so reordering or inserting members here misroutes every later call.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("00161007-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [ComImport, TypeLibType(0x1040), Guid("00161007-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmProcessor1
     {
         /// <summary>
@@ -29,7 +29,7 @@ namespace LTMMLib
     /// derived interface must expose are redeclared with 'new', and they must keep their DispIds
     /// and order to reach the same native entries.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1040), Guid("001610BC-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [ComImport, TypeLibType(0x1040), Guid("001610BC-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmProcessors : IltmmProcessors1
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)]
@@ -53,7 +53,7 @@ namespace LTMMLib
     /// This is the base collection interface; IltmmProcessors extends it with
     /// RegisterExternalProcessor at DispId 9.
     /// </summary>
-    [ComImport, Guid("00161008-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("00161008-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType(0x1040)]
     public interface IltmmProcessors1
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)]
@@ -71,7 +71,7 @@ namespace LTMMLib
         void RemoveAll();
     }
 
-    [ComImport, TypeLibType((short) 0x1040), Guid("0016102E-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [ComImport, TypeLibType(0x1040), Guid("0016102E-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmRenderers
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)]
@@ -83,7 +83,7 @@ namespace LTMMLib
         void Refresh();
     }
 
-    [ComImport, Guid("0016100D-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("0016100D-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType(0x1040)]
     public interface IltmmSampleSource
     {
         [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -103,7 +103,7 @@ namespace LTMMLib
     /// <summary>
     /// These methods are the receiving counterpart of IltmmSampleSource.
     /// </summary>
-    [TypeLibType((short) 0x1040), Guid("0016100E-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
+    [TypeLibType(0x1040), Guid("0016100E-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
     public interface IltmmSampleTarget
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(1)]
@@ -123,7 +123,7 @@ namespace LTMMLib
     /// InterfaceType 1 is InterfaceIsIUnknown, so this is a vtable-only interface with no IDispatch
     /// and no DispIds. It can only be called early-bound, and slot order is the declaration order.
     /// </summary>
-    [InterfaceType((short) 1), ComImport, Guid("0016105A-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [InterfaceType(1), ComImport, Guid("0016105A-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmStreamMoniker
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -132,7 +132,7 @@ namespace LTMMLib
         void GetStream([MarshalAs(UnmanagedType.Interface), Out] out IStream ppStream);
     }
 
-    [TypeLibType((short) 0x1040), ComImport, Guid("001610A2-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [TypeLibType(0x1040), ComImport, Guid("001610A2-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmSupportManager
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(1)]
@@ -141,7 +141,7 @@ namespace LTMMLib
         void UnlockSupport([In] int Support, [In, MarshalAs(UnmanagedType.BStr)] string Key);
     }
 
-    [TypeLibType((short) 0x1040), Guid("00161058-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
+    [TypeLibType(0x1040), Guid("00161058-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
     public interface IltmmTVTuner
     {
         [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -160,7 +160,7 @@ namespace LTMMLib
         int GetInputType([In] int Index);
     }
 
-    [TypeLibType((short) 0x1040), ComImport, Guid("00161046-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [TypeLibType(0x1040), ComImport, Guid("00161046-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmTargetDevices
     {
         [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -176,7 +176,7 @@ namespace LTMMLib
     /// This interface redeclares members of IltmmTargetFormat2 and adds the cache methods at
     /// DispIds 15 to 0x12. The DispIds must match the type library for late-bound callers.
     /// </summary>
-    [TypeLibType((short) 0x1040), Guid("0016109B-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
+    [TypeLibType(0x1040), Guid("0016109B-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
     public interface IltmmTargetFormat : IltmmTargetFormat2
     {
         [DispId(11), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -193,7 +193,7 @@ namespace LTMMLib
         new void ShowCacheDialog([In] int Dialog, [In] int hWnd);
     }
 
-    [ComImport, TypeLibType((short) 0x1040), Guid("00161093-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [ComImport, TypeLibType(0x1040), Guid("00161093-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmTargetFormat2 : IltmmTargetFormat1
     {
         [DispId(11), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -204,7 +204,7 @@ namespace LTMMLib
     /// This is the top of a three-level chain (Formats, Formats2, Formats1) in which each level
     /// redeclares the same members with matching DispIds.
     /// </summary>
-    [ComImport, Guid("0016109C-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("0016109C-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType(0x1040)]
     public interface IltmmTargetFormats : IltmmTargetFormats2
     {
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(2)]
@@ -220,7 +220,7 @@ namespace LTMMLib
         new void RemoveAll();
     }
 
-    [TypeLibType((short) 0x1040), ComImport, Guid("00161044-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [TypeLibType(0x1040), ComImport, Guid("00161044-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmTargetFormats1
     {
         [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -236,7 +236,7 @@ namespace LTMMLib
         void RemoveAll();
     }
 
-    [ComImport, TypeLibType((short) 0x1040), Guid("00161094-B1BA-11CE-ABC6-F5B2E79D9E3F")]
+    [ComImport, TypeLibType(0x1040), Guid("00161094-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     public interface IltmmTargetFormats2 : IltmmTargetFormats1
     {
         [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -252,7 +252,7 @@ namespace LTMMLib
         new void RemoveAll();
     }
 
-    [Guid("0016103E-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType((short) 0x1040), ComImport]
+    [Guid("0016103E-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType(0x1040), ComImport]
     public interface IltmmVCRControl
     {
         [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -287,7 +287,7 @@ namespace LTMMLib
         void SeekTimecode([In] int Timecode);
     }
 
-    [ComImport, Guid("0016108A-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("0016108A-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType(0x1040)]
     public interface IltmmVideoFormats
     {
         [DispId(2), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -297,7 +297,7 @@ namespace LTMMLib
         int Find([In, MarshalAs(UnmanagedType.BStr)] string SubType, [In] int Width, [In] int Height);
     }
 
-    [ComImport, Guid("00161082-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType((short) 0x1040)]
+    [ComImport, Guid("00161082-B1BA-11CE-ABC6-F5B2E79D9E3F"), TypeLibType(0x1040)]
     public interface IltmmVideoProcAmp
     {
         /// <summary>
@@ -312,7 +312,7 @@ namespace LTMMLib
         void Get([In] int property, out int lValue, out int Flags);
     }
 
-    [TypeLibType((short) 0x1040), Guid("00161056-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
+    [TypeLibType(0x1040), Guid("00161056-B1BA-11CE-ABC6-F5B2E79D9E3F"), ComImport]
     public interface IltmmWMMutualExclusion
     {
         [DispId(1), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]

@@ -58,7 +58,7 @@ namespace LTMMLib
     /// </summary>
     [ComImport, 
     Guid("00161029-B1BA-11CE-ABC6-F5B2E79D9E3F"), 
-    ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2)]
+    ClassInterface(ClassInterfaceType.None), TypeLibType(2)]
     public class ltmmSampleSourceClass : 
         IltmmSampleSource, ltmmSampleSource, IltmmObjectWrapper
     {
@@ -88,7 +88,7 @@ namespace LTMMLib
 
     [ComImport, 
     Guid("0016102A-B1BA-11CE-ABC6-F5B2E79D9E3F"), 
-    ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2)]
+    ClassInterface(ClassInterfaceType.None), TypeLibType(2)]
     public class ltmmSampleTargetClass : 
         IltmmSampleTarget, ltmmSampleTarget, IltmmObjectWrapper
     {
@@ -155,7 +155,7 @@ namespace LTMMLib
 
     [ComImport, 
     Guid("00161059-B1BA-11CE-ABC6-F5B2E79D9E3F"), 
-    ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2)]
+    ClassInterface(ClassInterfaceType.None), TypeLibType(2)]
     public class ltmmStreamMonikerClass : 
         IltmmStreamMoniker, ltmmStreamMoniker
     {
@@ -167,7 +167,7 @@ namespace LTMMLib
 
     [ComImport, 
     Guid("001610A1-B1BA-11CE-ABC6-F5B2E79D9E3F"), 
-    ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2)]
+    ClassInterface(ClassInterfaceType.None), TypeLibType(2)]
     public class ltmmSupportManagerClass : 
         IltmmSupportManager, ltmmSupportManager
     {

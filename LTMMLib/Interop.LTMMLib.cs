@@ -8,7 +8,7 @@ namespace LTMMLib {
     /// may go through the vtable or IDispatch; the member order here must match the native vtable,
     /// since reordering silently invokes the wrong method.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("001610B8-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCaptureCtrl9 : IltmmCaptureCtrl8 {
@@ -158,7 +158,7 @@ namespace LTMMLib {
     /// Extends IltmmCaptureInputs1 and redeclares both members so that, seen through this
     /// interface, they occupy the same vtable slots.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("0016108D-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCaptureInputs : IltmmCaptureInputs1 {
@@ -171,7 +171,7 @@ namespace LTMMLib {
         new int Find([In] [MarshalAs(UnmanagedType.BStr)] string Name);
     }
     
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("00161002-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCaptureInputs1 {
@@ -184,7 +184,7 @@ namespace LTMMLib {
         int Find([In] [MarshalAs(UnmanagedType.BStr)] string Name);
     }
     
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("0016103A-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCaptureSizes {
@@ -210,7 +210,7 @@ namespace LTMMLib {
         int Selection { get; set; }
     }
     
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("00161074-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCaptureSubTypes {
@@ -223,7 +223,7 @@ namespace LTMMLib {
         int Find([In] [MarshalAs(UnmanagedType.BStr)] string Name);
     }
     
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("00161096-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCompressors : IltmmCompressors1 {
@@ -252,7 +252,7 @@ namespace LTMMLib {
         int Selection { get; set; }
     }
     
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("00161004-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmCompressors1 {
@@ -272,7 +272,7 @@ namespace LTMMLib {
         void Refresh();
     }
     
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("001610B5-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmConvert : IltmmConvert12 {
@@ -364,7 +364,7 @@ namespace LTMMLib {
     /// Base convert interface whose seven members must stay first and in this order, so that
     /// derived interfaces extending it keep their vtable slots.
     /// </summary>
-    [TypeLibType(((short)(4160)))]
+    [TypeLibType(4160)]
     [Guid("00161010-B1BA-11CE-ABC6-F5B2E79D9E3F")]
     [ComImport()]
     public interface IltmmConvert1 {

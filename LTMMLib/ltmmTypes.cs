@@ -6,10 +6,10 @@ namespace LTMMLib
     // their type library entries are not at hand: their GUIDs and DispIds are not known here, so
     // they carry none and are plain interfaces, with only the members that their callers use.
 
-    [TypeLibType((short) 0x1040)]
+    [TypeLibType(0x1040)]
     public interface IltmmCaptureCtrl8 { }
 
-    [TypeLibType((short) 0x1040)]
+    [TypeLibType(0x1040)]
     public interface IltmmObjectWrapper
     {
         [return: MarshalAs(UnmanagedType.IUnknown)]
@@ -17,13 +17,13 @@ namespace LTMMLib
         void SetWrappedObject([In, MarshalAs(UnmanagedType.IUnknown)] object pObject);
     }
 
-    [TypeLibType((short) 0x1040)]
+    [TypeLibType(0x1040)]
     public interface IltmmRenderer { }
 
-    [TypeLibType((short) 0x1040)]
+    [TypeLibType(0x1040)]
     public interface IltmmTargetDevice { }
 
-    [TypeLibType((short) 0x1040)]
+    [TypeLibType(0x1040)]
     public interface IltmmTargetFormat1 { }
 
     /// <summary>
