@@ -24,26 +24,26 @@ Partial Class RemoveCalibration
     Private Sub InitializeComponent()
         Me.btnCancel = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.RadioButton11 = New System.Windows.Forms.CheckBox
-        Me.RadioButton12 = New System.Windows.Forms.CheckBox
-        Me.RadioButton1 = New System.Windows.Forms.CheckBox
-        Me.RadioButton13 = New System.Windows.Forms.CheckBox
-        Me.RadioButton2 = New System.Windows.Forms.CheckBox
-        Me.RadioButton14 = New System.Windows.Forms.CheckBox
-        Me.RadioButton3 = New System.Windows.Forms.CheckBox
-        Me.RadioButton15 = New System.Windows.Forms.CheckBox
-        Me.RadioButton4 = New System.Windows.Forms.CheckBox
-        Me.RadioButton16 = New System.Windows.Forms.CheckBox
-        Me.RadioButton5 = New System.Windows.Forms.CheckBox
-        Me.RadioButton17 = New System.Windows.Forms.CheckBox
-        Me.RadioButton10 = New System.Windows.Forms.CheckBox
-        Me.RadioButton18 = New System.Windows.Forms.CheckBox
-        Me.RadioButton9 = New System.Windows.Forms.CheckBox
-        Me.RadioButton19 = New System.Windows.Forms.CheckBox
-        Me.RadioButton8 = New System.Windows.Forms.CheckBox
-        Me.RadioButton20 = New System.Windows.Forms.CheckBox
-        Me.RadioButton7 = New System.Windows.Forms.CheckBox
-        Me.RadioButton6 = New System.Windows.Forms.CheckBox
+        Me.CheckBox11 = New System.Windows.Forms.CheckBox
+        Me.CheckBox12 = New System.Windows.Forms.CheckBox
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.CheckBox13 = New System.Windows.Forms.CheckBox
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.CheckBox14 = New System.Windows.Forms.CheckBox
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox
+        Me.CheckBox15 = New System.Windows.Forms.CheckBox
+        Me.CheckBox4 = New System.Windows.Forms.CheckBox
+        Me.CheckBox16 = New System.Windows.Forms.CheckBox
+        Me.CheckBox5 = New System.Windows.Forms.CheckBox
+        Me.CheckBox17 = New System.Windows.Forms.CheckBox
+        Me.CheckBox10 = New System.Windows.Forms.CheckBox
+        Me.CheckBox18 = New System.Windows.Forms.CheckBox
+        Me.CheckBox9 = New System.Windows.Forms.CheckBox
+        Me.CheckBox19 = New System.Windows.Forms.CheckBox
+        Me.CheckBox8 = New System.Windows.Forms.CheckBox
+        Me.CheckBox20 = New System.Windows.Forms.CheckBox
+        Me.CheckBox7 = New System.Windows.Forms.CheckBox
+        Me.CheckBox6 = New System.Windows.Forms.CheckBox
         Me.btnOk = New System.Windows.Forms.Button
         Me.GroupBox1.SuspendLayout()
         Me.SuspendLayout()
@@ -60,26 +60,26 @@ Partial Class RemoveCalibration
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.RadioButton11)
-        Me.GroupBox1.Controls.Add(Me.RadioButton12)
-        Me.GroupBox1.Controls.Add(Me.RadioButton1)
-        Me.GroupBox1.Controls.Add(Me.RadioButton13)
-        Me.GroupBox1.Controls.Add(Me.RadioButton2)
-        Me.GroupBox1.Controls.Add(Me.RadioButton14)
-        Me.GroupBox1.Controls.Add(Me.RadioButton3)
-        Me.GroupBox1.Controls.Add(Me.RadioButton15)
-        Me.GroupBox1.Controls.Add(Me.RadioButton4)
-        Me.GroupBox1.Controls.Add(Me.RadioButton16)
-        Me.GroupBox1.Controls.Add(Me.RadioButton5)
-        Me.GroupBox1.Controls.Add(Me.RadioButton17)
-        Me.GroupBox1.Controls.Add(Me.RadioButton10)
-        Me.GroupBox1.Controls.Add(Me.RadioButton18)
-        Me.GroupBox1.Controls.Add(Me.RadioButton9)
-        Me.GroupBox1.Controls.Add(Me.RadioButton19)
-        Me.GroupBox1.Controls.Add(Me.RadioButton8)
-        Me.GroupBox1.Controls.Add(Me.RadioButton20)
-        Me.GroupBox1.Controls.Add(Me.RadioButton7)
-        Me.GroupBox1.Controls.Add(Me.RadioButton6)
+        Me.GroupBox1.Controls.Add(Me.CheckBox11)
+        Me.GroupBox1.Controls.Add(Me.CheckBox12)
+        Me.GroupBox1.Controls.Add(Me.CheckBox1)
+        Me.GroupBox1.Controls.Add(Me.CheckBox13)
+        Me.GroupBox1.Controls.Add(Me.CheckBox2)
+        Me.GroupBox1.Controls.Add(Me.CheckBox14)
+        Me.GroupBox1.Controls.Add(Me.CheckBox3)
+        Me.GroupBox1.Controls.Add(Me.CheckBox15)
+        Me.GroupBox1.Controls.Add(Me.CheckBox4)
+        Me.GroupBox1.Controls.Add(Me.CheckBox16)
+        Me.GroupBox1.Controls.Add(Me.CheckBox5)
+        Me.GroupBox1.Controls.Add(Me.CheckBox17)
+        Me.GroupBox1.Controls.Add(Me.CheckBox10)
+        Me.GroupBox1.Controls.Add(Me.CheckBox18)
+        Me.GroupBox1.Controls.Add(Me.CheckBox9)
+        Me.GroupBox1.Controls.Add(Me.CheckBox19)
+        Me.GroupBox1.Controls.Add(Me.CheckBox8)
+        Me.GroupBox1.Controls.Add(Me.CheckBox20)
+        Me.GroupBox1.Controls.Add(Me.CheckBox7)
+        Me.GroupBox1.Controls.Add(Me.CheckBox6)
         Me.GroupBox1.Location = New System.Drawing.Point(4, 4)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(476, 228)
@@ -87,205 +87,205 @@ Partial Class RemoveCalibration
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Please select calibrations to remove"
         '
-        'RadioButton11
+        'CheckBox11
         '
-        Me.RadioButton11.AutoSize = True
-        Me.RadioButton11.Location = New System.Drawing.Point(252, 20)
-        Me.RadioButton11.Name = "RadioButton11"
-        Me.RadioButton11.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton11.TabIndex = 10
-        Me.RadioButton11.Tag = "10"
-        Me.RadioButton11.UseVisualStyleBackColor = True
+        Me.CheckBox11.AutoSize = True
+        Me.CheckBox11.Location = New System.Drawing.Point(252, 20)
+        Me.CheckBox11.Name = "CheckBox11"
+        Me.CheckBox11.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox11.TabIndex = 10
+        Me.CheckBox11.Tag = "10"
+        Me.CheckBox11.UseVisualStyleBackColor = True
         '
-        'RadioButton12
+        'CheckBox12
         '
-        Me.RadioButton12.AutoSize = True
-        Me.RadioButton12.Location = New System.Drawing.Point(252, 40)
-        Me.RadioButton12.Name = "RadioButton12"
-        Me.RadioButton12.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton12.TabIndex = 11
-        Me.RadioButton12.Tag = "11"
-        Me.RadioButton12.UseVisualStyleBackColor = True
+        Me.CheckBox12.AutoSize = True
+        Me.CheckBox12.Location = New System.Drawing.Point(252, 40)
+        Me.CheckBox12.Name = "CheckBox12"
+        Me.CheckBox12.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox12.TabIndex = 11
+        Me.CheckBox12.Tag = "11"
+        Me.CheckBox12.UseVisualStyleBackColor = True
         '
-        'RadioButton1
+        'CheckBox1
         '
-        Me.RadioButton1.AutoSize = True
-        Me.RadioButton1.Location = New System.Drawing.Point(8, 20)
-        Me.RadioButton1.Name = "RadioButton1"
-        Me.RadioButton1.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton1.TabIndex = 0
-        Me.RadioButton1.Tag = "0"
-        Me.RadioButton1.UseVisualStyleBackColor = True
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.Location = New System.Drawing.Point(8, 20)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox1.TabIndex = 0
+        Me.CheckBox1.Tag = "0"
+        Me.CheckBox1.UseVisualStyleBackColor = True
         '
-        'RadioButton13
+        'CheckBox13
         '
-        Me.RadioButton13.AutoSize = True
-        Me.RadioButton13.Location = New System.Drawing.Point(252, 60)
-        Me.RadioButton13.Name = "RadioButton13"
-        Me.RadioButton13.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton13.TabIndex = 12
-        Me.RadioButton13.Tag = "12"
-        Me.RadioButton13.UseVisualStyleBackColor = True
+        Me.CheckBox13.AutoSize = True
+        Me.CheckBox13.Location = New System.Drawing.Point(252, 60)
+        Me.CheckBox13.Name = "CheckBox13"
+        Me.CheckBox13.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox13.TabIndex = 12
+        Me.CheckBox13.Tag = "12"
+        Me.CheckBox13.UseVisualStyleBackColor = True
         '
-        'RadioButton2
+        'CheckBox2
         '
-        Me.RadioButton2.AutoSize = True
-        Me.RadioButton2.Location = New System.Drawing.Point(8, 40)
-        Me.RadioButton2.Name = "RadioButton2"
-        Me.RadioButton2.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton2.TabIndex = 1
-        Me.RadioButton2.Tag = "1"
-        Me.RadioButton2.UseVisualStyleBackColor = True
+        Me.CheckBox2.AutoSize = True
+        Me.CheckBox2.Location = New System.Drawing.Point(8, 40)
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.CheckBox2.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox2.TabIndex = 1
+        Me.CheckBox2.Tag = "1"
+        Me.CheckBox2.UseVisualStyleBackColor = True
         '
-        'RadioButton14
+        'CheckBox14
         '
-        Me.RadioButton14.AutoSize = True
-        Me.RadioButton14.Location = New System.Drawing.Point(252, 80)
-        Me.RadioButton14.Name = "RadioButton14"
-        Me.RadioButton14.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton14.TabIndex = 13
-        Me.RadioButton14.Tag = "13"
-        Me.RadioButton14.UseVisualStyleBackColor = True
+        Me.CheckBox14.AutoSize = True
+        Me.CheckBox14.Location = New System.Drawing.Point(252, 80)
+        Me.CheckBox14.Name = "CheckBox14"
+        Me.CheckBox14.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox14.TabIndex = 13
+        Me.CheckBox14.Tag = "13"
+        Me.CheckBox14.UseVisualStyleBackColor = True
         '
-        'RadioButton3
+        'CheckBox3
         '
-        Me.RadioButton3.AutoSize = True
-        Me.RadioButton3.Location = New System.Drawing.Point(8, 60)
-        Me.RadioButton3.Name = "RadioButton3"
-        Me.RadioButton3.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton3.TabIndex = 2
-        Me.RadioButton3.Tag = "2"
-        Me.RadioButton3.UseVisualStyleBackColor = True
+        Me.CheckBox3.AutoSize = True
+        Me.CheckBox3.Location = New System.Drawing.Point(8, 60)
+        Me.CheckBox3.Name = "CheckBox3"
+        Me.CheckBox3.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox3.TabIndex = 2
+        Me.CheckBox3.Tag = "2"
+        Me.CheckBox3.UseVisualStyleBackColor = True
         '
-        'RadioButton15
+        'CheckBox15
         '
-        Me.RadioButton15.AutoSize = True
-        Me.RadioButton15.Location = New System.Drawing.Point(252, 100)
-        Me.RadioButton15.Name = "RadioButton15"
-        Me.RadioButton15.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton15.TabIndex = 14
-        Me.RadioButton15.Tag = "14"
-        Me.RadioButton15.UseVisualStyleBackColor = True
+        Me.CheckBox15.AutoSize = True
+        Me.CheckBox15.Location = New System.Drawing.Point(252, 100)
+        Me.CheckBox15.Name = "CheckBox15"
+        Me.CheckBox15.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox15.TabIndex = 14
+        Me.CheckBox15.Tag = "14"
+        Me.CheckBox15.UseVisualStyleBackColor = True
         '
-        'RadioButton4
+        'CheckBox4
         '
-        Me.RadioButton4.AutoSize = True
-        Me.RadioButton4.Location = New System.Drawing.Point(8, 80)
-        Me.RadioButton4.Name = "RadioButton4"
-        Me.RadioButton4.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton4.TabIndex = 3
-        Me.RadioButton4.Tag = "3"
-        Me.RadioButton4.UseVisualStyleBackColor = True
+        Me.CheckBox4.AutoSize = True
+        Me.CheckBox4.Location = New System.Drawing.Point(8, 80)
+        Me.CheckBox4.Name = "CheckBox4"
+        Me.CheckBox4.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox4.TabIndex = 3
+        Me.CheckBox4.Tag = "3"
+        Me.CheckBox4.UseVisualStyleBackColor = True
         '
-        'RadioButton16
+        'CheckBox16
         '
-        Me.RadioButton16.AutoSize = True
-        Me.RadioButton16.Location = New System.Drawing.Point(252, 120)
-        Me.RadioButton16.Name = "RadioButton16"
-        Me.RadioButton16.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton16.TabIndex = 15
-        Me.RadioButton16.Tag = "15"
-        Me.RadioButton16.UseVisualStyleBackColor = True
+        Me.CheckBox16.AutoSize = True
+        Me.CheckBox16.Location = New System.Drawing.Point(252, 120)
+        Me.CheckBox16.Name = "CheckBox16"
+        Me.CheckBox16.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox16.TabIndex = 15
+        Me.CheckBox16.Tag = "15"
+        Me.CheckBox16.UseVisualStyleBackColor = True
         '
-        'RadioButton5
+        'CheckBox5
         '
-        Me.RadioButton5.AutoSize = True
-        Me.RadioButton5.Location = New System.Drawing.Point(8, 100)
-        Me.RadioButton5.Name = "RadioButton5"
-        Me.RadioButton5.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton5.TabIndex = 4
-        Me.RadioButton5.Tag = "4"
-        Me.RadioButton5.UseVisualStyleBackColor = True
+        Me.CheckBox5.AutoSize = True
+        Me.CheckBox5.Location = New System.Drawing.Point(8, 100)
+        Me.CheckBox5.Name = "CheckBox5"
+        Me.CheckBox5.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox5.TabIndex = 4
+        Me.CheckBox5.Tag = "4"
+        Me.CheckBox5.UseVisualStyleBackColor = True
         '
-        'RadioButton17
+        'CheckBox17
         '
-        Me.RadioButton17.AutoSize = True
-        Me.RadioButton17.Location = New System.Drawing.Point(252, 140)
-        Me.RadioButton17.Name = "RadioButton17"
-        Me.RadioButton17.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton17.TabIndex = 16
-        Me.RadioButton17.Tag = "16"
-        Me.RadioButton17.UseVisualStyleBackColor = True
+        Me.CheckBox17.AutoSize = True
+        Me.CheckBox17.Location = New System.Drawing.Point(252, 140)
+        Me.CheckBox17.Name = "CheckBox17"
+        Me.CheckBox17.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox17.TabIndex = 16
+        Me.CheckBox17.Tag = "16"
+        Me.CheckBox17.UseVisualStyleBackColor = True
         '
-        'RadioButton10
+        'CheckBox10
         '
-        Me.RadioButton10.AutoSize = True
-        Me.RadioButton10.Location = New System.Drawing.Point(8, 200)
-        Me.RadioButton10.Name = "RadioButton10"
-        Me.RadioButton10.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton10.TabIndex = 9
-        Me.RadioButton10.Tag = "9"
-        Me.RadioButton10.UseVisualStyleBackColor = True
+        Me.CheckBox10.AutoSize = True
+        Me.CheckBox10.Location = New System.Drawing.Point(8, 200)
+        Me.CheckBox10.Name = "CheckBox10"
+        Me.CheckBox10.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox10.TabIndex = 9
+        Me.CheckBox10.Tag = "9"
+        Me.CheckBox10.UseVisualStyleBackColor = True
         '
-        'RadioButton18
+        'CheckBox18
         '
-        Me.RadioButton18.AutoSize = True
-        Me.RadioButton18.Location = New System.Drawing.Point(252, 160)
-        Me.RadioButton18.Name = "RadioButton18"
-        Me.RadioButton18.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton18.TabIndex = 17
-        Me.RadioButton18.Tag = "17"
-        Me.RadioButton18.UseVisualStyleBackColor = True
+        Me.CheckBox18.AutoSize = True
+        Me.CheckBox18.Location = New System.Drawing.Point(252, 160)
+        Me.CheckBox18.Name = "CheckBox18"
+        Me.CheckBox18.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox18.TabIndex = 17
+        Me.CheckBox18.Tag = "17"
+        Me.CheckBox18.UseVisualStyleBackColor = True
         '
-        'RadioButton9
+        'CheckBox9
         '
-        Me.RadioButton9.AutoSize = True
-        Me.RadioButton9.Location = New System.Drawing.Point(8, 180)
-        Me.RadioButton9.Name = "RadioButton9"
-        Me.RadioButton9.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton9.TabIndex = 8
-        Me.RadioButton9.Tag = "8"
-        Me.RadioButton9.UseVisualStyleBackColor = True
+        Me.CheckBox9.AutoSize = True
+        Me.CheckBox9.Location = New System.Drawing.Point(8, 180)
+        Me.CheckBox9.Name = "CheckBox9"
+        Me.CheckBox9.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox9.TabIndex = 8
+        Me.CheckBox9.Tag = "8"
+        Me.CheckBox9.UseVisualStyleBackColor = True
         '
-        'RadioButton19
+        'CheckBox19
         '
-        Me.RadioButton19.AutoSize = True
-        Me.RadioButton19.Location = New System.Drawing.Point(252, 180)
-        Me.RadioButton19.Name = "RadioButton19"
-        Me.RadioButton19.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton19.TabIndex = 18
-        Me.RadioButton19.Tag = "18"
-        Me.RadioButton19.UseVisualStyleBackColor = True
+        Me.CheckBox19.AutoSize = True
+        Me.CheckBox19.Location = New System.Drawing.Point(252, 180)
+        Me.CheckBox19.Name = "CheckBox19"
+        Me.CheckBox19.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox19.TabIndex = 18
+        Me.CheckBox19.Tag = "18"
+        Me.CheckBox19.UseVisualStyleBackColor = True
         '
-        'RadioButton8
+        'CheckBox8
         '
-        Me.RadioButton8.AutoSize = True
-        Me.RadioButton8.Location = New System.Drawing.Point(8, 160)
-        Me.RadioButton8.Name = "RadioButton8"
-        Me.RadioButton8.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton8.TabIndex = 7
-        Me.RadioButton8.Tag = "7"
-        Me.RadioButton8.UseVisualStyleBackColor = True
+        Me.CheckBox8.AutoSize = True
+        Me.CheckBox8.Location = New System.Drawing.Point(8, 160)
+        Me.CheckBox8.Name = "CheckBox8"
+        Me.CheckBox8.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox8.TabIndex = 7
+        Me.CheckBox8.Tag = "7"
+        Me.CheckBox8.UseVisualStyleBackColor = True
         '
-        'RadioButton20
+        'CheckBox20
         '
-        Me.RadioButton20.AutoSize = True
-        Me.RadioButton20.Location = New System.Drawing.Point(252, 200)
-        Me.RadioButton20.Name = "RadioButton20"
-        Me.RadioButton20.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton20.TabIndex = 19
-        Me.RadioButton20.Tag = "19"
-        Me.RadioButton20.UseVisualStyleBackColor = True
+        Me.CheckBox20.AutoSize = True
+        Me.CheckBox20.Location = New System.Drawing.Point(252, 200)
+        Me.CheckBox20.Name = "CheckBox20"
+        Me.CheckBox20.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox20.TabIndex = 19
+        Me.CheckBox20.Tag = "19"
+        Me.CheckBox20.UseVisualStyleBackColor = True
         '
-        'RadioButton7
+        'CheckBox7
         '
-        Me.RadioButton7.AutoSize = True
-        Me.RadioButton7.Location = New System.Drawing.Point(8, 140)
-        Me.RadioButton7.Name = "RadioButton7"
-        Me.RadioButton7.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton7.TabIndex = 6
-        Me.RadioButton7.Tag = "6"
-        Me.RadioButton7.UseVisualStyleBackColor = True
+        Me.CheckBox7.AutoSize = True
+        Me.CheckBox7.Location = New System.Drawing.Point(8, 140)
+        Me.CheckBox7.Name = "CheckBox7"
+        Me.CheckBox7.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox7.TabIndex = 6
+        Me.CheckBox7.Tag = "6"
+        Me.CheckBox7.UseVisualStyleBackColor = True
         '
-        'RadioButton6
+        'CheckBox6
         '
-        Me.RadioButton6.AutoSize = True
-        Me.RadioButton6.Location = New System.Drawing.Point(8, 120)
-        Me.RadioButton6.Name = "RadioButton6"
-        Me.RadioButton6.Size = New System.Drawing.Size(15, 14)
-        Me.RadioButton6.TabIndex = 5
-        Me.RadioButton6.Tag = "5"
-        Me.RadioButton6.UseVisualStyleBackColor = True
+        Me.CheckBox6.AutoSize = True
+        Me.CheckBox6.Location = New System.Drawing.Point(8, 120)
+        Me.CheckBox6.Name = "CheckBox6"
+        Me.CheckBox6.Size = New System.Drawing.Size(15, 14)
+        Me.CheckBox6.TabIndex = 5
+        Me.CheckBox6.Tag = "5"
+        Me.CheckBox6.UseVisualStyleBackColor = True
         '
         'btnOk
         '
@@ -319,25 +319,25 @@ Partial Class RemoveCalibration
     End Sub
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents RadioButton11 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton12 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton1 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton13 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton2 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton14 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton3 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton15 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton4 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton16 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton5 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton17 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton10 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton18 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton9 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton19 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton8 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton20 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton7 As System.Windows.Forms.CheckBox
-    Friend WithEvents RadioButton6 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox12 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox13 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox14 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox15 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox16 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox17 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox18 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox9 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox19 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox20 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox7 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox6 As System.Windows.Forms.CheckBox
     Friend WithEvents btnOk As System.Windows.Forms.Button
 End Class

@@ -41,16 +41,16 @@ Public Class RemoveCalibration
 
 #Region "Method"
 
-    Private Sub CalibrationForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RemoveCalibration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TraduciForm()
 
         For i As Integer = _calibration.GetLowerBound(0) To _calibration.GetUpperBound(0)
-            ' Row i is shown on RadioButton(i + 1), whose Tag is i, so the array must be
+            ' Row i is shown on CheckBox(i + 1), whose Tag is i, so the array must be
             ' zero-based with at most 20 rows, or the lookup finds no control.
-            Me.GroupBox1.Controls.Item("RadioButton" & (i + 1).ToString()).Text = _calibration(i, 0)
+            Me.GroupBox1.Controls.Item("CheckBox" & (i + 1).ToString()).Text = _calibration(i, 0)
             If CalibrationHelper.CalibrationIsEmpty(i, _calibration(i, 0)) Then
-                Me.GroupBox1.Controls.Item("RadioButton" & (i + 1).ToString()).Enabled = False
+                Me.GroupBox1.Controls.Item("CheckBox" & (i + 1).ToString()).Enabled = False
             End If
         Next
     End Sub

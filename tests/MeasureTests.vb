@@ -210,8 +210,8 @@ Public Class MeasureTests
                    Dim main As Main = Ui.StartMain("Cal3=4. Ruler", "Scale3=100", "Unit3=mm")
                    Dim emptyEnabled As Boolean = True
                    Ui.Answer(Ui.Press("OK", Sub(dialog)
-                                                emptyEnabled = Ui.Find(Of CheckBox)(dialog, Function(c) c.Name = "RadioButton1").Enabled
-                                                Ui.Find(Of CheckBox)(dialog, Function(c) c.Name = "RadioButton4").Checked = True
+                                                emptyEnabled = Ui.Find(Of CheckBox)(dialog, Function(c) c.Name = "CheckBox1").Enabled
+                                                Ui.Find(Of CheckBox)(dialog, Function(c) c.Name = "CheckBox4").Checked = True
                                             End Sub))
                    main.RemoveCalibrationToolStripMenuItem.PerformClick()
                    Assert.False(emptyEnabled)
