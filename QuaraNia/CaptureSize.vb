@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class CaptureSize
     Private _width As Integer = 0
-    Private _Height As Integer = 0
+    Private _height As Integer = 0
 
     Public Sub New(width As Integer, height As Integer)
         Me.Width = width
@@ -21,10 +21,10 @@ Public Class CaptureSize
 
     Public Property Height() As Integer
         Get
-            Return Me._Height
+            Return Me._height
         End Get
         Set(ByVal value As Integer)
-            Me._Height = value
+            Me._height = value
         End Set
     End Property
 

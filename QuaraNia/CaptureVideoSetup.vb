@@ -126,30 +126,20 @@ Public Class CaptureVideoSetup
     End Sub
 
     Private Sub TraduciForm()
-        Dim sezione As String = "CaptureVideoSetup"
-        Me.Text = Messages.GetTraduzione(sezione)
+        Me.Text = Messages.GetTraduzione("CaptureVideoSetup")
 
-        sezione = "SaveVideoAs"
-        Me.lblFileName.Text = Messages.GetTraduzione(sezione)
-        sezione = "FrameRate"
-        Me.lblFrameRate.Text = Messages.GetTraduzione(sezione)
-        sezione = "UseCompression"
-        Me.chkUseCompression.Text = Messages.GetTraduzione(sezione)
-        sezione = "Codec"
-        Me.lblCodec.Text = Messages.GetTraduzione(sezione)
-        sezione = "CaptureStop"
-        Me.lblStop.Text = Messages.GetTraduzione(sezione)
+        Me.lblFileName.Text = Messages.GetTraduzione("SaveVideoAs")
+        Me.lblFrameRate.Text = Messages.GetTraduzione("FrameRate")
+        Me.chkUseCompression.Text = Messages.GetTraduzione("UseCompression")
+        Me.lblCodec.Text = Messages.GetTraduzione("Codec")
+        Me.lblStop.Text = Messages.GetTraduzione("CaptureStop")
 
-        sezione = "CaptureVideoSetupOk"
-        Me.btnOk.Text = Messages.GetTraduzione(sezione)
-        sezione = "CaptureVideoSetupCancel"
-        Me.btnCancel.Text = Messages.GetTraduzione(sezione)
+        Me.btnOk.Text = Messages.GetTraduzione("CaptureVideoSetupOk")
+        Me.btnCancel.Text = Messages.GetTraduzione("CaptureVideoSetupCancel")
 
         ' Order matters: LifeTime treats index 1 as minutes.
-        sezione = "Seconds"
-        Me.cboUnitMeasureStop.Items.Add(Messages.GetTraduzione(sezione))
-        sezione = "Minutes"
-        Me.cboUnitMeasureStop.Items.Add(Messages.GetTraduzione(sezione))
+        Me.cboUnitMeasureStop.Items.Add(Messages.GetTraduzione("Seconds"))
+        Me.cboUnitMeasureStop.Items.Add(Messages.GetTraduzione("Minutes"))
     End Sub
 
     Private Sub CaptureVideoSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

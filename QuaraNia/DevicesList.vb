@@ -28,12 +28,9 @@ Public Class DevicesList
     End Sub
 
     Private Sub TraduciForm()
-        Dim sezione As String = "DevicesList"
-        Me.Text = Messages.GetTraduzione(sezione)
-        sezione = "DevicesListOk"
-        Me.btnOk.Text = Messages.GetTraduzione(sezione)
-        sezione = "DevicesListCancel"
-        Me.btnCancel.Text = Messages.GetTraduzione(sezione)
+        Me.Text = Messages.GetTraduzione("DevicesList")
+        Me.btnOk.Text = Messages.GetTraduzione("DevicesListOk")
+        Me.btnCancel.Text = Messages.GetTraduzione("DevicesListCancel")
     End Sub
 
     Private Sub DevicesList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

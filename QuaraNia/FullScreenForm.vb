@@ -66,8 +66,7 @@ Public Class FullScreenForm
     End Sub
 
     Private Shared Function GetImageSize() As Size
-        Dim size As Size = New Size(_capture.VideoCaptureSizes.Item(_capture.VideoCaptureSizes.Selection).Width, _capture.VideoCaptureSizes.Item(_capture.VideoCaptureSizes.Selection).Height)
-        Return size
+        Return New Size(_capture.VideoCaptureSizes.Item(_capture.VideoCaptureSizes.Selection).Width, _capture.VideoCaptureSizes.Item(_capture.VideoCaptureSizes.Selection).Height)
     End Function
 
     Private Shared Sub Ridimensiona(ByVal imageSize As Size)

@@ -40,14 +40,13 @@ Public Class Grid
         End Get
     End Property
 
-    Private Sub DisegnaRiga(ByVal g As Graphics, ByVal col As Integer, ByVal rectangle As Rectangle)
-        ' The index is a row: line i sits at i*Height/Rows, so Height 480 with 4 rows gives lines
-        ' at 120, 240 and 360.
-        g.DrawLine(_pen, 0, col * rectangle.Height / GridInfo.Rows, rectangle.Width, col * rectangle.Height / GridInfo.Rows)
+    Private Sub DisegnaRiga(ByVal g As Graphics, ByVal row As Integer, ByVal rectangle As Rectangle)
+        ' Line i sits at i*Height/Rows, so Height 480 with 4 rows gives lines at 120, 240 and 360.
+        g.DrawLine(_pen, 0, row * rectangle.Height / GridInfo.Rows, rectangle.Width, row * rectangle.Height / GridInfo.Rows)
     End Sub
 
-    Private Sub DisegnaColonna(ByVal g As Graphics, ByVal row As Integer, ByVal rectangle As Rectangle)
-        g.DrawLine(_pen, row * rectangle.Width / _gridInfo.Cols, 0, row * rectangle.Width / GridInfo.Cols, rectangle.Height)
+    Private Sub DisegnaColonna(ByVal g As Graphics, ByVal col As Integer, ByVal rectangle As Rectangle)
+        g.DrawLine(_pen, col * rectangle.Width / _gridInfo.Cols, 0, col * rectangle.Width / GridInfo.Cols, rectangle.Height)
     End Sub
 
     Private Sub DisegnaGrid(ByVal g As Graphics, ByVal rectangle As Rectangle)
@@ -81,15 +80,13 @@ Public Class Grid
     Private Function GetQuadrato(ByVal rectangle As Rectangle) As Rectangle
         ' Returns the square with the longer side and the same centre: 200x100 at (50,75) becomes
         ' 200x200 at (50,25).
-        Dim rettangolo As New Rectangle(rectangle.X + (rectangle.Width - Max(rectangle.Width, rectangle.Height)) / 2, rectangle.Y + (rectangle.Height - Max(rectangle.Width, rectangle.Height)) / 2, Max(rectangle.Width, rectangle.Height), Max(rectangle.Width, rectangle.Height))
-        Return rettangolo
+        Return New Rectangle(rectangle.X + (rectangle.Width - Max(rectangle.Width, rectangle.Height)) / 2, rectangle.Y + (rectangle.Height - Max(rectangle.Width, rectangle.Height)) / 2, Max(rectangle.Width, rectangle.Height), Max(rectangle.Width, rectangle.Height))
     End Function
 
     Private Function GetRettangolo(ByVal rectangle As Rectangle, ByVal circle As Integer) As Rectangle
         ' Circle i of Circles is scaled to i/Circles of the area and centred: 640x480 with 4
         ' circles, circle 2 gives 320x240 at (160,120). The origin ignores rectangle.X and Y.
-        Dim rettangolo As New Rectangle((rectangle.Width - rectangle.Width / GridInfo.Circles * circle) / 2, (rectangle.Height - rectangle.Height / GridInfo.Circles * circle) / 2, rectangle.Width / GridInfo.Circles * circle, rectangle.Height / GridInfo.Circles * circle)
-        Return rettangolo
+        Return New Rectangle((rectangle.Width - rectangle.Width / GridInfo.Circles * circle) / 2, (rectangle.Height - rectangle.Height / GridInfo.Circles * circle) / 2, rectangle.Width / GridInfo.Circles * circle, rectangle.Height / GridInfo.Circles * circle)
     End Function
 
     Private Sub DisegnaCerchio(ByVal g As Graphics, ByVal circle As Integer, ByVal rectangle As Rectangle)
@@ -169,10 +166,6 @@ Public Class GridInfo
     Private _circularGrid As Boolean = False
     Private _saveWithImage As Boolean = False
     Private _color As System.Drawing.Color = System.Drawing.Color.White
-
-    Public Sub New()
-        MyBase.New()
-    End Sub
 
     Public Property Rows() As Single
         Get
