@@ -11,7 +11,7 @@ Partial Class Main
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents DeleteAll As System.Windows.Forms.Button
-    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAuxiliary As System.Windows.Forms.TextBox
     Friend WithEvents Title As System.Windows.Forms.Label
     Friend WithEvents Measurements As System.Windows.Forms.Label
     Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton

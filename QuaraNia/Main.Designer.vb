@@ -18,7 +18,7 @@ Partial Class Main
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.DeleteAll = New System.Windows.Forms.Button
-        Me.TextBox4 = New System.Windows.Forms.TextBox
+        Me.txtAuxiliary = New System.Windows.Forms.TextBox
         Me.Title = New System.Windows.Forms.Label
         Me.Measurements = New System.Windows.Forms.Label
         Me.RadioButton3 = New System.Windows.Forms.RadioButton
@@ -130,7 +130,7 @@ Partial Class Main
         Me.pnlDati.Controls.Add(Me.Label4)
         Me.pnlDati.Controls.Add(Me.Label2)
         Me.pnlDati.Controls.Add(Me.DeleteAll)
-        Me.pnlDati.Controls.Add(Me.TextBox4)
+        Me.pnlDati.Controls.Add(Me.txtAuxiliary)
         Me.pnlDati.Controls.Add(Me.Title)
         Me.pnlDati.Controls.Add(Me.Measurements)
         Me.pnlDati.Controls.Add(Me.RadioButton3)
@@ -234,12 +234,12 @@ Partial Class Main
         Me.DeleteAll.Text = "Delete All"
         Me.DeleteAll.UseVisualStyleBackColor = True
         '
-        'TextBox4
+        'txtAuxiliary
         '
-        Me.TextBox4.Location = New System.Drawing.Point(80, 86)
-        Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(174, 20)
-        Me.TextBox4.TabIndex = 7
+        Me.txtAuxiliary.Location = New System.Drawing.Point(80, 86)
+        Me.txtAuxiliary.Name = "txtAuxiliary"
+        Me.txtAuxiliary.Size = New System.Drawing.Size(174, 20)
+        Me.txtAuxiliary.TabIndex = 7
         '
         'Title
         '

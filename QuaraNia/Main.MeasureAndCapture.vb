@@ -114,7 +114,7 @@ Partial Public Class Main
     End Sub
     Private Sub CaptureImage()
         Dim Msg As String
-        Dim Handle2 As UInteger
+        Dim pixelTypes As UInteger
         Dim res As Short
         'Avvio l'acquisizione mediante twain
         Dim ss As String = UserSettings.GetValue("SelSource")
@@ -124,7 +124,7 @@ Partial Public Class Main
             ' image. Measurements are cleared because they belong to the previous image.
             My.Computer.Clipboard.Clear()
             DeleteAllObjects()
-            res = eztwain.TWAIN_AcquireToClipboard(Me.Handle.ToInt32, Handle2)
+            res = eztwain.TWAIN_AcquireToClipboard(Me.Handle.ToInt32, pixelTypes)
             If res = 0 Then
                 Msg = Messages.GetMessage("msg1")
                 MsgBox(Msg, MsgBoxStyle.Information, MyLibrary.GetAssemblyTitle)
@@ -145,16 +145,14 @@ Partial Public Class Main
     End Sub
     Private Function distancep1p2(ByVal p1, ByVal p2) As Single
         'Calcolo la distanza tra 2 punti
-        Dim temp As Single
         ' Euclidean distance in pixels. Example: (0,0) to (3,4) gives 5.
-        temp = Math.Sqrt((p2.X - p1.X) ^ 2 + (p2.Y - p1.Y) ^ 2)
-        distancep1p2 = temp
+        distancep1p2 = Math.Sqrt((p2.X - p1.X) ^ 2 + (p2.Y - p1.Y) ^ 2)
     End Function
     Public Sub PictureBox1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
         Dim msg As String
         TraceableEvent = True
         ' Slots run from 0 to 99, so at most 100 objects are kept.
-        If MeasureNumber < 99 Then
+        If MeasureNumber < MAX_NUMBER_OF_MISURES - 1 Then
             If MeasureLineOn = True Or MeasureAreaOn = True Or IndicateOn = True Then
                 MeasureNumber += 1
                 ' Slot layout per object: 0 press point, 1 release point, 2 box size at drawing
@@ -185,8 +183,6 @@ Partial Public Class Main
     End Sub
     Public Sub PictureBox1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseUp
         Dim ds As Single
-        Dim ratio As Single
-        Dim msg As String
         ' Skips a MouseUp that has no matching MouseDown on the picture, for example after a
         ' dialog closed over it.
         If TraceableEvent = False Then Exit Sub
@@ -207,16 +203,14 @@ Partial Public Class Main
                 MeasureNumber -= 1
                 Exit Sub
             End If
-            ratio = CType(PictureBox1.Image.Width / PictureBox1.Width, Single)
-            msg = "pixel"
             If CalibSelected = True Then
                 If Not SelectCalibration.SelectedItem.Contains("[") Then
                     ' The length is the pixel distance as a fraction of the box width at drawing
                     ' time, times the calibration value. Example: 200 px on an 800 px box with
                     ' calibration 10 gives 2.5. Val yields 0 for a non-numeric value.
-                    ds = CType(((distancep1p2(Objects(MeasureNumber, 0), _
+                    ds = (distancep1p2(Objects(MeasureNumber, 0), _
                     Objects(MeasureNumber, 1)) / Objects(MeasureNumber, 2).X) * _
-                    Val(calibration(SelectCalibration.SelectedIndex, 1))), Single)
+                    Val(calibration(SelectCalibration.SelectedIndex, 1))
                     lstMeasures.BeginUpdate()
                     lstMeasures.Items.Add((MeasureNumber + 1).ToString & _
                         ". " & lengthText & " " & ds.ToString & " " & _
@@ -251,7 +245,7 @@ Partial Public Class Main
                 ' Objects(s, 2) holds the box size when the object was drawn, so points are
                 ' rescaled to the current size. Example: drawn at width 800, now 400, ratio 0.5,
                 ' so (200,100) is painted at (100,50).
-                ratio = CType(PictureBox1.Size.Width / Objects(s, 2).X, Single)
+                ratio = PictureBox1.Size.Width / Objects(s, 2).X
                 If Objects(s, 3).X = 1 Then 'Linea
                     ' PenObjects is shared by every object, so caps and width are set again on
                     ' each pass.
@@ -263,15 +257,15 @@ Partial Public Class Main
                         g.DrawLine(PenObjects, ratio * Objects(s, 0).X, ratio * _
                         Objects(s, 0).Y, ratio * Objects(s, 1).X, ratio * Objects(s, 1).Y)
                         g.DrawString((s + 1).ToString, _
-                        DefaultFont, numberColour, CType(ratio * Objects _
-                        (s, 0).X + 4, Single), CType(ratio * Objects(s, 0).Y + 4, Single))
+                        DefaultFont, numberColour, ratio * Objects _
+                        (s, 0).X + 4, ratio * Objects(s, 0).Y + 4)
                     Else
                         PenObjects.Width = 2
                         g.DrawLine(PenObjects, ratio * Objects(s, 0).X, ratio * _
                         Objects(s, 0).Y, ratio * Objects(s, 1).X, ratio * Objects(s, 1).Y)
                         g.DrawString((s + 1).ToString, _
-                        DefaultFont, numberColour, CType(ratio * Objects _
-                        (s, 0).X + 4, Single), CType(ratio * Objects(s, 0).Y + 4, Single))
+                        DefaultFont, numberColour, ratio * Objects _
+                        (s, 0).X + 4, ratio * Objects(s, 0).Y + 4)
                     End If
                 End If
                 ' Arrows start at the press point, while their number is drawn beside the release
@@ -284,15 +278,15 @@ Partial Public Class Main
                         g.DrawLine(PenObjects, ratio * Objects(s, 0).X, ratio * Objects(s, 0).Y, ratio * _
                         Objects(s, 1).X, ratio * Objects(s, 1).Y)
                         g.DrawString((s + 1).ToString, _
-                        DefaultFont, numberColour, CType(ratio * Objects(s, 1).X + 4, Single), _
-                        CType(ratio * Objects(s, 1).Y + 4, Single))
+                        DefaultFont, numberColour, ratio * Objects(s, 1).X + 4, _
+                        ratio * Objects(s, 1).Y + 4)
                     Else
                         PenObjects.Width = 5
                         g.DrawLine(PenObjects, ratio * Objects(s, 0).X, ratio * Objects(s, 0).Y, ratio * _
                         Objects(s, 1).X, ratio * Objects(s, 1).Y)
                         g.DrawString((s + 1).ToString, _
-                        DefaultFont, numberColour, CType(ratio * Objects(s, 1).X + 4, Single), _
-                        CType(ratio * Objects(s, 1).Y + 4, Single))
+                        DefaultFont, numberColour, ratio * Objects(s, 1).X + 4, _
+                        ratio * Objects(s, 1).Y + 4)
                     End If
                 End If
             Next s
@@ -557,19 +551,14 @@ Partial Public Class Main
         tsbtnStop.PerformClick()
     End Sub
     Private Sub SetDefaultFormat(ByVal fileName As String, ByVal useCompression As Boolean, ByVal codecName As String)
-        Dim tempFileName As String
-        Dim streamType As String = Nothing
+        Dim streamType As String = ltmmCapture.VideoCaptureStreamType
         Dim periodIndex As Integer
-        tempFileName = Nothing
-        periodIndex = 0
-        streamType = ltmmCapture.VideoCaptureStreamType
         If streamType = "{E436EB83-524F-11CE-9F53-0020AF0BA770}" Then
             ' The MPEG-2 stream is recorded under the chosen name with the extension "mpg".
-            tempFileName = fileName
             ' Only the extension is replaced. Example: "clip.avi" gives periodIndex 5 and becomes
             ' "clip.mpg". With no period, LastIndexOf returns -1, so the name becomes just "mpg".
-            periodIndex = (tempFileName.LastIndexOf(".")) + 1
-            ltmmCapture.TargetFile = tempFileName.Remove(periodIndex) + "mpg"
+            periodIndex = fileName.LastIndexOf(".") + 1
+            ltmmCapture.TargetFile = fileName.Remove(periodIndex) + "mpg"
             ltmmCapture.TargetFormat = 11
 
             ltmmCapture.AudioCompressors.Selection = -1

@@ -27,8 +27,8 @@ Partial Public Class Main
     Private Function PrintAuxiliary(ByVal position As Single, ByVal e As PrintPageEventArgs) As Single
 
 
-        If Not String.IsNullOrEmpty(TextBox4.Text) Then
-            e.Graphics.DrawString(Label1.Text + " " + TextBox4.Text, Windows.Forms.Control.DefaultFont, Brushes.Black, CSng(e.MarginBounds.Left), position)
+        If Not String.IsNullOrEmpty(txtAuxiliary.Text) Then
+            e.Graphics.DrawString(Label1.Text + " " + txtAuxiliary.Text, Windows.Forms.Control.DefaultFont, Brushes.Black, CSng(e.MarginBounds.Left), position)
             position += Me.GetRowHeight(e.MarginBounds)
         End If
 
@@ -104,7 +104,7 @@ Partial Public Class Main
         For i As Integer = 0 To lstMeasures.Items.Count - 1
 
             Array.Resize(allLines, allLines.Length + 1)
-            allLines(allLines.Length - 1) = CType(lstMeasures.Items(i), String)
+            allLines(allLines.Length - 1) = lstMeasures.Items(i)
 
         Next
 
@@ -167,7 +167,7 @@ Partial Public Class Main
 
     ''Gestione report 
     Private Sub OpenReport(ByVal filename As String)
-        Dim et, msg1, msg2, msg3 As String
+        Dim commento, msg1, msg2, msg3 As String
         Dim i, t As Integer
 
         Dim calibrationInUse As Integer
@@ -215,14 +215,14 @@ Partial Public Class Main
         txtTitle.Text = fsReconstructed.ReadLine()  'definisce il titolo
         txtDate.Text = fsReconstructed.ReadLine()  'definisce la data
         txtOperator.Text = fsReconstructed.ReadLine()  'definisce l'operatore
-        TextBox4.Text = fsReconstructed.ReadLine()
-        et = fsReconstructed.ReadLine()  'definisce il commento
+        txtAuxiliary.Text = fsReconstructed.ReadLine()
+        commento = fsReconstructed.ReadLine()  'definisce il commento
         txtComments.Text = ""
         ' Reverses SaveText: Chr(14) goes back to CR and Chr(11) back to LF, restoring the
         ' comment's line breaks from its single stored line.
-        For i = 0 To Len(et) - 1
+        For i = 0 To Len(commento) - 1
 
-            Select Case et.Chars(i)
+            Select Case commento.Chars(i)
 
                 Case Chr(14)
                     txtComments.Text = txtComments.Text + Chr(13)
@@ -231,7 +231,7 @@ Partial Public Class Main
                     txtComments.Text = txtComments.Text + Chr(10)
 
                 Case Else
-                    txtComments.Text = txtComments.Text + et.Chars(i)
+                    txtComments.Text = txtComments.Text + commento.Chars(i)
 
             End Select
         Next
@@ -327,9 +327,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub SaveReportAs(ByVal fn As String)
-        Dim StrEng As String
+        Dim savedMsg As String
 
-        StrEng = Messages.GetMessage("msg16")
+        savedMsg = Messages.GetMessage("msg16")
         msgNoData = Messages.GetMessage("msgNoData")
         'controlla l'esistenza dell'immagine e in caso affermativo procede alla memorizzazione
 
@@ -356,7 +356,7 @@ Partial Public Class Main
 
             'inserisce i dati di immagine nel file
             bw.Write(br2.ReadBytes(fs2.Length))
-            MsgBox(StrEng)
+            MsgBox(savedMsg)
 
             br1.Close()
             fs1.Close()
@@ -390,7 +390,7 @@ Partial Public Class Main
         Print(t, txtTitle.Text + vbNewLine)   'Titolo 
         Print(t, txtDate.Text + vbNewLine)   'Data
         Print(t, txtOperator.Text + vbNewLine)   'Nominativo operatore
-        Print(t, TextBox4.Text + vbNewLine)
+        Print(t, txtAuxiliary.Text + vbNewLine)
         commento = ""        'Commento
         ' CR and LF are swapped for Chr(14) and Chr(11) so the whole comment fits on one line;
         ' OpenReport reads it back with a single ReadLine.
@@ -625,9 +625,7 @@ Partial Public Class Main
 
     Private Function GetMeasurementsValues(ByVal value As String) As String()
 
-        Dim valueWithoutUnitOfMeasure As String = value
-
-        Dim tokens() As String = valueWithoutUnitOfMeasure.Split(CType(" ", Char()))
+        Dim tokens() As String = value.Split(CType(" ", Char()))
         ' Drops exactly one trailing character of the first space-separated token. Example: "12.5m
         ' 3" gives {"12.5", "3"}. An item that starts with a space leaves an empty first token,
         ' and Substring throws.
@@ -670,8 +668,8 @@ Partial Public Class Main
                     If txtOperator.Text <> "" Then
                         tw.WriteLine(String.Join(Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator, Label3.Text, txtOperator.Text))
                     End If
-                    If TextBox4.Text <> "" Then
-                        tw.WriteLine(String.Join(Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator, Label1.Text, TextBox4.Text))
+                    If txtAuxiliary.Text <> "" Then
+                        tw.WriteLine(String.Join(Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator, Label1.Text, txtAuxiliary.Text))
                     End If
 
 

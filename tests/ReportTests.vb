@@ -11,7 +11,7 @@ Public Class ReportTests
         main.txtTitle.Text = "Sample"
         main.txtDate.Text = "01/02/2026"
         main.txtOperator.Text = "Ann"
-        main.TextBox4.Text = "Lot 7"
+        main.txtAuxiliary.Text = "Lot 7"
         main.txtComments.Text = "first line" & vbCrLf & "second line"
         main.MeasureToolStripMenuItem.PerformClick()
         Ui.Drag(main, New Point(10, 50), New Point(110, 50))
@@ -50,7 +50,7 @@ Public Class ReportTests
                    Assert.Equal({"The report has been saved."}, Ui.Shown)
                    main = Reopened(report)
                    Assert.Empty(Ui.Shown)
-                   Assert.Equal({"Sample", "01/02/2026", "Ann", "Lot 7"}, {main.txtTitle.Text, main.txtDate.Text, main.txtOperator.Text, main.TextBox4.Text})
+                   Assert.Equal({"Sample", "01/02/2026", "Ann", "Lot 7"}, {main.txtTitle.Text, main.txtDate.Text, main.txtOperator.Text, main.txtAuxiliary.Text})
                    Assert.Equal({"first line", "second line"}, main.txtComments.Lines)
                    Assert.Equal(3, measures.Length)
                    Assert.Equal(measures, main.lstMeasures.Items.Cast(Of String)())
