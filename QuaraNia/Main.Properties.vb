@@ -6,11 +6,6 @@ Imports System.Drawing.Imaging
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Declared WithEvents, so assigning a new control to this field moves any Handles-clause
-    ''' handlers to the new instance. Unlike the other controls, it is Private, so only this class
-    ''' can reach it.
-    ''' </summary>
     Private WithEvents ltmmCapture As AxLTMMLib.AxltmmCaptureCtrl
 
 #Region "Properties"

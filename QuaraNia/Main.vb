@@ -17,15 +17,7 @@ Partial Public Class Main
     Private Const MAX_NUMBER_OF_MISURES As Integer = 100
     Private Const MAX_NUMBER_OF_CALIBRATIONS As Integer = 20
 
-    ''' <summary>
-    ''' One As clause types every name in the list, so both are String. Like every Dim at class
-    ''' level, they are Private.
-    ''' </summary>
     Dim lengthText, indicationText As String
-    ''' <summary>
-    ''' Until it is assigned, this holds the Date default of midnight on 1 January of year 1, not an
-    ''' empty value.
-    ''' </summary>
     Dim dateText As Date
     Dim msgNoData As String
 
@@ -40,10 +32,6 @@ Partial Public Class Main
     Private IsDrawing As Boolean
     Private MeasureLineOn As Boolean
     Private MeasureAreaOn As Boolean
-    ''' <summary>
-    ''' Both names are Boolean because one As clause covers the whole list. They start False, as do
-    ''' the other mode flags.
-    ''' </summary>
     Private IndicateOn, PointOn As Boolean
 
     ' For when the measurement is loaded from outside
@@ -76,15 +64,9 @@ Partial Public Class Main
     Private _emptyText As String
     Private _lastLine As Integer
 
-    ''' <summary>
-    ''' This field starts as Nothing, so code that reads it before assignment must allow for that.
-    ''' </summary>
     Private _captureImages As CaptureImages
     Private _captureVideo As Boolean
 
-    ''' <summary>
-    ''' This field starts as Nothing until a grid form is assigned.
-    ''' </summary>
     Private _gridForm As Grid
     Private components As System.ComponentModel.IContainer
     Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
@@ -122,9 +104,6 @@ Partial Public Class Main
     Friend WithEvents tsbtnStop As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsmniShowLiveVideo As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsbtnCaptureVideo As System.Windows.Forms.ToolStripButton
-    ''' <summary>
-    ''' Like Timer1, its Tick runs on the UI thread, and it raises no Tick until it is enabled.
-    ''' </summary>
     Friend WithEvents tmrStopVideo As System.Windows.Forms.Timer
     Friend WithEvents tsbtnGrid As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbtnRotate As System.Windows.Forms.ToolStripButton
@@ -136,23 +115,13 @@ Partial Public Class Main
     Friend WithEvents tsbtnRotateLive As System.Windows.Forms.ToolStripButton
     Friend WithEvents RenameCalibrationsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' The debugger steps over this method and does not treat it as user code.
-    ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' Try/Finally makes MyBase.Dispose run even if disposing the components container throws,
-        ' so the window handle is still released.
         Try
-            ' When disposing is False the call comes from the finalizer, and other managed objects
-            ' may already be finalized, so components is touched only on an explicit Dispose. It
-            ' is Nothing when the designer created no components that need disposal.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' The base form disposes its child controls and releases its window handle, so this
-            ' call must come last.
             MyBase.Dispose(disposing)
         End Try
     End Sub
