@@ -625,7 +625,7 @@ Partial Public Class Main
 
     Private Function GetMeasurementsValues(ByVal value As String) As String()
 
-        Dim tokens() As String = value.Split(CType(" ", Char()))
+        Dim tokens() As String = value.Split(" "c)
         ' Drops exactly one trailing character of the first space-separated token. Example: "12.5m
         ' 3" gives {"12.5", "3"}. An item that starts with a space leaves an empty first token,
         ' and Substring throws.
