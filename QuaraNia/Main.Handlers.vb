@@ -23,10 +23,7 @@ Partial Public Class Main
         End If
         Using frm As New FlipRotate
             If frm.ShowDialog() = DialogResult.OK Then
-                ' The picture before lets go of its file once the turned copy is shown, as on import.
-                Dim previous As Image = PictureBox1.Image
-                PictureBox1.Image = Turned(previous, frm.Action)
-                previous.Dispose()
+                ShowPicture(Turned(PictureBox1.Image, frm.Action))
                 ' The measures' points belong to the picture as it was.
                 DeleteAllObjects()
                 RidimensionaPictureBox()

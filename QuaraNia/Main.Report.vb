@@ -802,10 +802,7 @@ Partial Public Class Main
             ' Existing measures are cleared before the new image replaces the old one, so their
             ' coordinates are never applied to it.
             DeleteAllObjects()
-            ' The picture before lets go of its file once the new one is shown.
-            Dim previous As Image = PictureBox1.Image
-            PictureBox1.Image = Image.FromFile(OpenImageFile.FileName)
-            If previous IsNot Nothing Then previous.Dispose()
+            ShowPicture(Image.FromFile(OpenImageFile.FileName))
             RidimensionaPictureBox()
 
         Else

@@ -83,6 +83,15 @@ Partial Public Class Main
         End Get
     End Property
 
+    ''' <summary>
+    ''' Shows the picture; the one before lets go of its file.
+    ''' </summary>
+    Private Sub ShowPicture(ByVal image As Image)
+        Dim previous As Image = PictureBox1.Image
+        PictureBox1.Image = image
+        If previous IsNot Nothing Then previous.Dispose()
+    End Sub
+
     Private Sub RidimensionaPictureBox()
         If PictureBox1.Image Is Nothing Then Exit Sub
         Ridimensiona(PictureBox1, PictureBox1.Image.Size)
