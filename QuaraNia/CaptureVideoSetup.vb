@@ -39,13 +39,16 @@ Public Class CaptureVideoSetup
     ''' </summary>
     Public ReadOnly Property LifeTime() As Integer
         Get
-            Dim stopCapture As Integer = Integer.Parse(txtStopCapture.Text)
-            If cboUnitMeasureStop.SelectedIndex = 1 Then 'minutes
-                stopCapture = stopCapture * 60
-            End If
-            Return stopCapture * 1000
+            Return CInt(StopMilliseconds(Integer.Parse(txtStopCapture.Text)))
         End Get
     End Property
+
+    Private Function StopMilliseconds(ByVal stopCapture As Long) As Long
+        If cboUnitMeasureStop.SelectedIndex = 1 Then 'minutes
+            stopCapture = stopCapture * 60
+        End If
+        Return stopCapture * 1000
+    End Function
 
     Public Sub New(ByVal ax As AxLTMMLib.AxltmmCaptureCtrl)
         ' Chiamata richiesta da Progettazione Windows Form.
@@ -112,7 +115,7 @@ Public Class CaptureVideoSetup
         ' LifeTime parses the text again: its milliseconds, the stop timer's interval, must be at
         ' least 1 and fit in an Integer.
         Dim stopTime As Integer
-        If (txtStopCapture.Text Is Nothing) OrElse (txtStopCapture.Text.Length = 0) OrElse (Not Integer.TryParse(txtStopCapture.Text, stopTime)) OrElse stopTime < 1 OrElse CLng(stopTime) * If(cboUnitMeasureStop.SelectedIndex = 1, 60000, 1000) > Integer.MaxValue Then
+        If (txtStopCapture.Text Is Nothing) OrElse (txtStopCapture.Text.Length = 0) OrElse (Not Integer.TryParse(txtStopCapture.Text, stopTime)) OrElse stopTime < 1 OrElse StopMilliseconds(stopTime) > Integer.MaxValue Then
             MessageBox.Show(Messages.GetMessageStopCaptureNotValid(), MyLibrary.GetAssemblyTitle(), MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtStopCapture.Focus()
             Return
